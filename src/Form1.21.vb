@@ -3,6 +3,12 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' keybd_event injects keystrokes into the system input queue, not into a chosen process, so
+    ''' they reach whichever window has keyboard focus at that moment. The server console has to be
+    ''' in front before any command is sent, and keys the operator types at the same time can
+    ''' interleave with the simulated ones.
+    ''' </summary>
     <DllImport("user32.dll", SetLastError:=True)> Public Shared Sub keybd_event(ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
     End Sub
     Private Sub NumericUpDown21_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown21.ValueChanged

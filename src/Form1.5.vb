@@ -382,6 +382,7 @@ Partial Public Class Form1
         Dim a, i, k, v, fsfs
         a = My.Computer.FileSystem.GetFiles(TextBox9.Text, FileIO.SearchOption.SearchAllSubDirectories, "*.*").Count
         ComboBox1.Items.Clear()
+        Form5.ListBox1.Items.Clear()
 
             For i = 0 To (a - 1)
             k = My.Computer.FileSystem.GetFiles(TextBox9.Text, FileIO.SearchOption.SearchAllSubDirectories, "*.*")(i)

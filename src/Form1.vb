@@ -363,13 +363,6 @@ Partial Public Class Form1
     ''' own typing, arrives with that key down.
     ''' </summary>
     Private Const KEYEVENTF_KEYUP = &H2
-    ''' <summary>
-    ''' keybd_event injects keystrokes into the system input queue, not into a chosen process, so
-    ''' they reach whichever window has keyboard focus at that moment. The server console has to be
-    ''' in front before any command is sent, and keys the operator types at the same time can
-    ''' interleave with the simulated ones.
-    ''' </summary>
-    Public Declare Sub keybd_event Lib "user32.dll" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
 
 
 
