@@ -242,7 +242,7 @@ Partial Public Class Form1
         SaveBat()
         SaveIniKontroler()
     End Sub
-    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
         Dim MainFormX = Me.Left + Me.Width / 2
         Dim MainFormY = Me.Top + Me.Height / 2
         Form3.Left = Me.Left + 30

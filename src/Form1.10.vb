@@ -197,7 +197,7 @@ tondon:
             Form2.Enabled = False
         End If
     End Sub
-    Private Sub CheckBox33_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox33_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox33.CheckedChanged
         If CheckBox34.Checked Then
             Call Form2.picLoad()
         End If

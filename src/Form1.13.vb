@@ -28,7 +28,7 @@ Partial Public Class Form1
         Next i
     End Sub
 
-    Private Sub ListBox2_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ListBox2_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ListBox2.SelectedIndexChanged
 label1:
         Dim Ida1 = ListBox2.SelectedIndex
         Dim v0 = Mid(KonsolTD(Ida1), 1, InStr(KonsolTD(Ida1), "^") - 1) 'cvar.ini

@@ -272,7 +272,7 @@ Partial Public Class Form1
         If TextBox16.Text <> "" Then My.Computer.Clipboard.SetText(TextBox16.Text)
     End Sub
 
-    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
 
 
         If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then

@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Dim Red, Green, Blue
         If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Red = ColorDialog1.Color.R
@@ -85,7 +85,7 @@ Partial Public Class Form1
         GroupBox26.Text = "Правила сервера: " & LTrim(Str(260 - Len(ColorPravila) - Len(TextBox11.Text))) & " символов осталось"
     End Sub
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         If TextBox22.Text = "" Then Exit Sub
         On Error Resume Next
         Dim PathOfEngineLogs, PathOfEngineConfig, dirName, a, scrn, clean
@@ -194,7 +194,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TrackBar13_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar13_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar13.Scroll
         Prioritet()
     End Sub
 

@@ -115,7 +115,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub CheckBox35_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox35_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox35.CheckedChanged
         If actives = 1 Then
             If CheckBox35.Checked = True Then
                 statusrezult = "1"
@@ -148,7 +148,7 @@ Partial Public Class Form1
         VervUpr("sv_client_reconnect_time", LTrim(Str(TrackBar5.Value)))
     End Sub
 
-    Private Sub TrackBar14_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar14_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar14.Scroll
         If actives = 1 Then
             ' Str always uses a period as the decimal separator, whatever the culture. For
             ' example, 100 on the bar gives "1".
@@ -158,11 +158,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TrackBar14_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar14_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar14.MouseCaptureChanged
         VervUpr("sv_vote_quota", LTrim(Str(TrackBar14.Value / 100)))
     End Sub
 
-    Private Sub NumericUpDown7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDown7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown7.ValueChanged
         If actives = 1 Then
             statusrezult = LTrim(Str(NumericUpDown7.Value))
             statusworld("sv_vote_time ", True)
@@ -170,7 +170,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub NumericUpDown8_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDown8_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown8.ValueChanged
         If actives = 1 Then
             statusrezult = LTrim(Str(NumericUpDown8.Value))
 
@@ -179,7 +179,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub NumericUpDown9_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDown9_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown9.ValueChanged
         If actives = 1 Then
             statusrezult = LTrim(Str(NumericUpDown9.Value))
             statusworld("sv_startteammoney 2 ", True)
@@ -187,7 +187,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub DomainUpDown1_SelectedItemChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DomainUpDown1_SelectedItemChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DomainUpDown1.SelectedItemChanged
         If actives = 1 Then
             ' Index 0 maps to "0", 1 to "-1" and 2 to "1". Any other index leaves the previous
             ' statusrezult in place.
@@ -206,7 +206,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub DomainUpDown2_SelectedItemChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DomainUpDown2_SelectedItemChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DomainUpDown2.SelectedItemChanged
         If actives = 1 Then
             If DomainUpDown2.SelectedIndex = 0 Then
                 statusrezult = "0"
@@ -222,7 +222,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TrackBar15_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar15_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar15.Scroll
         If actives = 1 Then
             statusrezult = LTrim(Str(TrackBar15.Value))
             GroupBox41.Text = "Время приве-вия " + LTrim(Str(TrackBar15.Value)) + "М"
@@ -230,7 +230,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TrackBar15_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar15_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar15.MouseCaptureChanged
         VervUpr("sv_hail_to_winner_time", LTrim(Str(TrackBar15.Value)))
     End Sub
 

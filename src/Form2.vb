@@ -119,8 +119,9 @@ Public Class Form2
 
         Dim newImg As Image
 
-        ' FromFile keeps the file locked while this image is alive.
-        newImg = Image.FromFile(Form1.ListImage)
+        ' Read through the file system rather than Image.FromFile, whose path does not go through
+        ' the file system's mapping of backslashes under Mono.
+        newImg = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(Form1.ListImage)))
         PictureBox1.BackgroundImage = newImg
 
     End Sub

@@ -37,6 +37,46 @@ Public Module Ui
         Main.Invoke(action)
     End Sub
 
+    ''' <summary>Runs the function on the UI thread and returns its value.</summary>
+    Public Function Run(Of T)(ByVal f As Func(Of T)) As T
+        Return CType(Main.Invoke(f), T)
+    End Function
+
+    ''' <summary>Waits, with the UI thread running, until the condition holds; False after ten seconds.</summary>
+    Public Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim until = Date.Now.AddSeconds(10)
+        Do Until Run(condition)
+            If Date.Now > until Then Return False
+            Thread.Sleep(5)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Starts the action on the UI thread, then answers the modal dialog it opens by clicking the
+    ''' dialog's button with the given caption, as a user would, and waits for the action to end.
+    ''' </summary>
+    Public Sub Answer(ByVal action As Action, ByVal button As String)
+        Dim before = Run(Function() Application.OpenForms.Cast(Of Form)().ToList())
+        Dim done = Main.BeginInvoke(action)
+        Dim dialog As Form = Nothing
+        Assert.True(WaitFor(Function()
+                                dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(d) Not before.Contains(d) AndAlso d.Visible)
+                                Return dialog IsNot Nothing
+                            End Function), "no dialog opened")
+        Run(Sub() CType(Find(dialog, button), Button).PerformClick())
+        Main.EndInvoke(done)
+    End Sub
+
+    Private Function Find(ByVal parent As Control, ByVal text As String) As Control
+        For Each c As Control In parent.Controls
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text Then Return c
+            Dim inner = Find(c, text)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
     ''' <summary>Raises a control's event as a user would, through its protected On… method.</summary>
     Public Sub Raise(ByVal control As Object, ByVal method As String)
         control.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(EventArgs)}, Nothing).Invoke(control, {EventArgs.Empty})

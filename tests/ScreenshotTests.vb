@@ -1,0 +1,45 @@
+Imports System.Drawing
+Imports System.Drawing.Imaging
+
+Public Class ScreenshotTests
+
+    Private Shared Function ShotsFolder() As String
+        Dim shots = Path.Combine(NewFolder(), "Screenshots")
+        Directory.CreateDirectory(shots)
+        For Each n In {"shot_a", "shot_b"}
+            Using b As New Bitmap(8, 8)
+                b.Save(Path.Combine(shots, n + ".jpg"), ImageFormat.Jpeg)
+            End Using
+            File.WriteAllText(Path.Combine(shots, n + ".ltx"), "dump")
+        Next
+        Return shots
+    End Function
+
+    <Fact>
+    Public Sub ViewerShowsChosenPictureWrapsForwardAndZooms()
+        Dim f = Main
+        Dim shots = ShotsFolder()
+        Dim viewer As Form2 = Nothing
+        Run(Sub()
+                f.TextBox6.Text = shots
+                f.CheckBox32.Checked = True
+                f.CheckBox33.Checked = True
+                f.CheckBox34.Checked = True
+                viewer = My.MyProject.Forms.Form2
+            End Sub)
+        Dim names = f.ListBox1.Items.Cast(Of String)().Select(Function(n) Path.GetFileNameWithoutExtension(n)).ToArray()
+        Assert.Equal(2, names.Length)
+        Assert.True(viewer.Visible)
+        Assert.Equal(names(0), viewer.Text)
+        Run(Sub() f.ListBox1.SelectedIndex = 1)
+        Assert.Equal(names(1), viewer.Text)
+        Run(Sub() Click(viewer.Button2))
+        Assert.Equal(names(0), viewer.Text)
+        Run(Sub() f.CheckBox33.Checked = False)
+        Assert.Equal(ImageLayout.Stretch, viewer.PictureBox1.BackgroundImageLayout)
+        Run(Sub() f.CheckBox33.Checked = True)
+        Assert.Equal(ImageLayout.Zoom, viewer.PictureBox1.BackgroundImageLayout)
+        Run(Sub() f.CheckBox34.Checked = False)
+        Assert.False(viewer.Visible)
+    End Sub
+End Class
