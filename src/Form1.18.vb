@@ -136,9 +136,9 @@ ReInitialize:
             dmdir = TextBox22.Text + "\AdminProfile"
             ComboBox3.Items.Clear()
             For dmN = 0 To My.Computer.FileSystem.GetDirectories(dmdir).Count - 1
-                ' The path is reversed so the first "\" marks the end of the last segment:
+                ' The path is reversed so the first separator marks the end of the last segment:
                 ' "D:\g\AdminProfile\duel" gives "duel".
-                a7 = Mid(StrReverse(My.Computer.FileSystem.GetDirectories(dmdir)(dmN)), 1, InStr(StrReverse(My.Computer.FileSystem.GetDirectories(dmdir)(dmN)), "\") - 1)
+                a7 = Mid(StrReverse(My.Computer.FileSystem.GetDirectories(dmdir)(dmN)), 1, InStr(StrReverse(My.Computer.FileSystem.GetDirectories(dmdir)(dmN)), IO.Path.DirectorySeparatorChar) - 1)
                 ComboBox3.Items.Add(StrReverse(a7))
             Next
         Else

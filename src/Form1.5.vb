@@ -404,7 +404,7 @@ Partial Public Class Form1
                 Dim lv
                 k = My.Computer.FileSystem.GetDirectories(pp, FileIO.SearchOption.SearchTopLevelOnly, "*.*")(i)
                 ' The folder's own name is the default map name, and level.ltx replaces it below.
-                v = StrReverse(Mid(StrReverse(k), 1, InStr(StrReverse(k), "\") - 1))
+                v = StrReverse(Mid(StrReverse(k), 1, InStr(StrReverse(k), IO.Path.DirectorySeparatorChar) - 1))
                 If My.Computer.FileSystem.FileExists(k & "\level.ltx") Then
                     FileOpen(7, k & "\level.ltx", 1)
                     Do While Not EOF(7)

@@ -94,8 +94,33 @@ Public Module Ui
         Return d
     End Function
 
+    ''' <summary>
+    ''' A game folder laid out as the start command lays it: the sample maps and app-data folder of
+    ''' stubs/game, the stand-ins and the controller's .ini in bin\, and fsgame.ltx naming the app-data
+    ''' folder.
+    ''' </summary>
+    Public Function GameFolder() As (Game As String, Data As String)
+        Dim here = AppDomain.CurrentDomain.BaseDirectory
+        Dim game = Path.Combine(NewFolder(), "game"), data = Path.Combine(game, "appdata")
+        My.Computer.FileSystem.CopyDirectory(Path.Combine(here, "game"), game)
+        Directory.CreateDirectory(Path.Combine(game, "bin", "dedicated"))
+        For Each f In {"xrEngine.exe", "dedicated/xrEngine.exe", "stalker_ccs.exe", "stalker_ccs.ini"}
+            File.Copy(Path.Combine(here, Path.GetFileName(f)), Path.Combine(game, "bin", f))
+        Next
+        File.WriteAllText(Path.Combine(game, "fsgame.ltx"), "$app_data_root$ = true| false|" + data + "\" + vbCrLf)
+        Return (game, data)
+    End Function
+
     ''' <summary>A map file as mp\ holds it: level_name and level_ver lines, CRLF, past 255 characters.</summary>
     Public Sub WriteMap(ByVal folder As String, ByVal name As String, ByVal ver As String)
         File.WriteAllText(Path.Combine(folder, name + ".ltx"), "level_name = " + name + vbCrLf + "level_ver = " + ver + vbCrLf + New String("-"c, 255) + vbCrLf)
+    End Sub
+End Module
+
+Partial Module Ui
+    ''' <summary>Picks the game folder with Button4, answering its folder dialog as a user would.</summary>
+    Public Sub OpenGame(ByVal game As String)
+        Run(Sub() Main.FolderBrowserDialog1.SelectedPath = game)
+        Answer(Sub() Click(Main.Button4), "OK")
     End Sub
 End Module
