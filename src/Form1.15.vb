@@ -141,6 +141,9 @@ Partial Public Class Form1
         ' the crash handling below. The peak is shown in whole megabytes: 536870912 bytes shows as
         ' 512.
         Text = "STALKER  ADMIN  " + ver + game + "  " + Str(Int(Process.GetProcessById(ProcessUser).PeakWorkingSet64 / 1024 / 1024)) + "Mb"
+        ' Mono still finds a process that this program started after it has exited, so the exit is
+        ' raised here as the same error.
+        If Process.GetProcessById(ProcessUser).HasExited Then Err.Raise(5)
         If Err.Number = 0 Then cpuUp()
         If Err.Number <> 0 Then
             Err.Clear()

@@ -35,8 +35,8 @@ Partial Public Class Form1
             ' for every number shown in the group box titles.
             a19 = LTrim(Str(5445))
         Else
-            ' The first six characters of portcl are dropped; the rest is used as the port.
-            a19 = LTrim(Mid(portcl, 7, Len(portcl)))
+            ' The seven characters of "portcl=" are dropped; the rest is used as the port.
+            a19 = LTrim(Mid(portcl, 8, Len(portcl)))
         End If
 
         Dim a10
@@ -239,6 +239,8 @@ ReInitialize:
         ' GetProcessById throws once the process has exited, and that is how closing the game is
         ' detected.
         dp4 = Process.GetProcessById(ProcessGame).Id
+        ' Mono still finds a process that this program started after it has exited.
+        If Process.GetProcessById(ProcessGame).HasExited Then Err.Raise(5)
         If Err.Number = 0 Then
             gcpuUp()
         Else

@@ -102,7 +102,7 @@ Public Module Ui
     Public Function GameFolder() As (Game As String, Data As String)
         Dim here = AppDomain.CurrentDomain.BaseDirectory
         Dim game = Path.Combine(NewFolder(), "game"), data = Path.Combine(game, "appdata")
-        My.Computer.FileSystem.CopyDirectory(Path.Combine(here, "game"), game)
+        FileIO.FileSystem.CopyDirectory(Path.Combine(here, "game"), game)
         Directory.CreateDirectory(Path.Combine(game, "bin", "dedicated"))
         For Each f In {"xrEngine.exe", "dedicated/xrEngine.exe", "stalker_ccs.exe", "stalker_ccs.ini"}
             File.Copy(Path.Combine(here, Path.GetFileName(f)), Path.Combine(game, "bin", f))

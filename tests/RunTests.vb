@@ -1,0 +1,79 @@
+''' <summary>Starting, watching and stopping the server, the controller and the game client stand-ins.</summary>
+Public Class RunTests
+
+    Private Shared Function CommandLine(ByVal folder As String) As String
+        Dim file = Path.Combine(folder, "command_line.txt")
+        Assert.True(WaitFor(Function() IO.File.Exists(file) AndAlso IO.File.ReadAllText(file) <> ""), file)
+        Return IO.File.ReadAllText(file)
+    End Function
+
+    ' Mono's Process.Start parses the argument string as a shell does, so the backslashes of the
+    ' launch line's paths do not reach the started program; the rest from -start on does.
+    Private Shared Function Launched(ByVal f As Form1) As String
+        Return Mid(f.TextBox1.Text, InStr(f.TextBox1.Text, "-start"))
+    End Function
+
+    <Fact>
+    Public Sub Button1StartsServerButton42KillsItAndTimer2Unlocks()
+        Dim f = Main
+        Dim g = GameFolder()
+        OpenGame(g.Game)
+        Run(Sub() Click(f.Controls.Find("Button1", True)(0)))
+        Try
+            Assert.EndsWith(Launched(f), CommandLine(Path.Combine(g.Game, "bin", "dedicated")))
+            Assert.False(f.Button4.Enabled)
+            Assert.True(f.Timer2.Enabled)
+            Run(Sub() Raise(f.Timer2, "OnTick"))
+            Assert.EndsWith("Mb", f.Text)
+            Run(Sub() Click(f.Button42))
+            Assert.True(WaitFor(Function()
+                                    Raise(f.Timer2, "OnTick")
+                                    Return f.Button4.Enabled
+                                End Function))
+            Assert.Equal(0, CInt(Form1.ProcessUser))
+        Finally
+            Process.Start("pkill", "-f " + g.Game).WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Button2AndButton21StartTheClient()
+        Dim f = Main
+        Dim g = GameFolder()
+        OpenGame(g.Game)
+        Dim bin = Path.Combine(g.Game, "bin")
+        Try
+            Run(Sub() Click(f.Button2))
+            Assert.NotEqual(0, CInt(Form1.ProcessGame))
+            Assert.True(f.Timer3.Enabled)
+            Assert.True(WaitFor(Function() File.Exists(Path.Combine(bin, "command_line.txt"))))
+            Run(Sub() Process.GetProcessById(Form1.ProcessGame).Kill())
+            Assert.True(WaitFor(Function()
+                                    Raise(f.Timer3, "OnTick")
+                                    Return Form1.ProcessGame = 0
+                                End Function))
+            Run(Sub()
+                    File.Delete(Path.Combine(bin, "command_line.txt"))
+                    f.TextBox8.Text = Path.Combine(bin, "xrEngine.exe")
+                    Click(f.Button21)
+                End Sub)
+            Assert.EndsWith("-start client(127.0.0.1/port=5447/Name=Player)", CommandLine(bin))
+        Finally
+            Run(Sub() f.BlockOffGame())
+            Process.Start("pkill", "-f " + g.Game).WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Button9StartsTheControllerWhichStartsTheServer()
+        Dim f = Main
+        Dim g = GameFolder()
+        OpenGame(g.Game)
+        Try
+            Run(Sub() Click(f.Button9))
+            Assert.EndsWith(Launched(f), CommandLine(Path.Combine(g.Game, "bin", "dedicated")))
+        Finally
+            Process.Start("pkill", "-f " + g.Game).WaitForExit()
+        End Try
+    End Sub
+End Class
