@@ -32,7 +32,7 @@ Public Class RunTests
                                 End Function))
             Assert.Equal(0, CInt(Form1.ProcessUser))
         Finally
-            Process.Start("pkill", "-f " + g.Game).WaitForExit()
+            KillUnder(g.Game)
         End Try
     End Sub
 
@@ -60,7 +60,7 @@ Public Class RunTests
             Assert.EndsWith("-start client(127.0.0.1/port=5447/Name=Player)", CommandLine(bin))
         Finally
             Run(Sub() f.BlockOffGame())
-            Process.Start("pkill", "-f " + g.Game).WaitForExit()
+            KillUnder(g.Game)
         End Try
     End Sub
 
@@ -73,7 +73,7 @@ Public Class RunTests
             Run(Sub() Click(f.Button9))
             Assert.EndsWith(Launched(f), CommandLine(Path.Combine(g.Game, "bin", "dedicated")))
         Finally
-            Process.Start("pkill", "-f " + g.Game).WaitForExit()
+            KillUnder(g.Game)
         End Try
     End Sub
 End Class

@@ -111,6 +111,11 @@ Public Module Ui
         Return (game, data)
     End Function
 
+    ''' <summary>Ends the stand-ins that run in the folder or below it.</summary>
+    Public Sub KillUnder(ByVal folder As String)
+        Process.Start("sh", "-c 'for p in $(pgrep -f ""xrEngine|stalker_ccs""); do case $(readlink /proc/$p/cwd) in " + folder + "*) kill $p;; esac; done'").WaitForExit()
+    End Sub
+
     ''' <summary>A map file as mp\ holds it: level_name and level_ver lines, CRLF, past 255 characters.</summary>
     Public Sub WriteMap(ByVal folder As String, ByVal name As String, ByVal ver As String)
         File.WriteAllText(Path.Combine(folder, name + ".ltx"), "level_name = " + name + vbCrLf + "level_ver = " + ver + vbCrLf + New String("-"c, 255) + vbCrLf)
