@@ -140,17 +140,16 @@ Partial Public Class Form1
         ' gives 5445.
         tmp1_val_port = Microsoft.VisualBasic.Val(Microsoft.VisualBasic.Mid(portsv, 8, Microsoft.VisualBasic.Len(portsv)))
         ' A move above the stored port that lands on NumericUpDown24's or NumericUpDown27's value
-        ' is shifted to NumericUpDown1's value plus one. Setting Value raises ValueChanged again,
-        ' so this handler runs once more for the new value.
+        ' steps one further. Setting Value raises ValueChanged again, so this handler runs once
+        ' more for the new value.
         If NumericUpDown23.Value <= 65533 And NumericUpDown23.Value > tmp1_val_port Then
-            If NumericUpDown23.Value = NumericUpDown24.Value Then NumericUpDown23.Value = NumericUpDown1.Value + 1
-            If NumericUpDown23.Value = NumericUpDown27.Value Then NumericUpDown23.Value = NumericUpDown1.Value + 1
+            If NumericUpDown23.Value = NumericUpDown24.Value Then NumericUpDown23.Value = NumericUpDown23.Value + 1
+            If NumericUpDown23.Value = NumericUpDown27.Value Then NumericUpDown23.Value = NumericUpDown23.Value + 1
         End If
-        ' A move below the stored port that hits a collision is shifted to NumericUpDown1's value
-        ' minus one.
+        ' A move below the stored port that hits a collision steps one further down.
         If NumericUpDown23.Value >= 3 And NumericUpDown23.Value < tmp1_val_port Then
-            If NumericUpDown23.Value = NumericUpDown24.Value Then NumericUpDown23.Value = NumericUpDown1.Value - 1
-            If NumericUpDown23.Value = NumericUpDown27.Value Then NumericUpDown23.Value = NumericUpDown1.Value - 1
+            If NumericUpDown23.Value = NumericUpDown24.Value Then NumericUpDown23.Value = NumericUpDown23.Value - 1
+            If NumericUpDown23.Value = NumericUpDown27.Value Then NumericUpDown23.Value = NumericUpDown23.Value - 1
         End If
         portsv = "portsv=" & Microsoft.VisualBasic.LTrim(Str(NumericUpDown23.Value))
         Call bat()

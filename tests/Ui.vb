@@ -15,6 +15,10 @@ Public Module Ui
             If form Is Nothing Then
                 Dim shown As New ManualResetEvent(False)
                 Dim t As New Thread(Sub()
+                                        ' An error in a handler that runs on its own, such as a timer's, is shown
+                                        ' rather than ending the test run.
+                                        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+                                        AddHandler Application.ThreadException, Sub(s, e) Console.Error.WriteLine(e.Exception)
                                         My.MySettings.Default.Reset()
                                         form = My.MyProject.Forms.Form1
                                         form.Show()
@@ -53,25 +57,33 @@ Public Module Ui
     End Function
 
     ''' <summary>
-    ''' Starts the action on the UI thread, then answers the modal dialog it opens by clicking the
-    ''' dialog's button with the given caption, as a user would, and waits for the action to end.
+    ''' Starts the action on the UI thread, then answers each modal dialog it opens in turn as a user
+    ''' would, and waits for the action to end: a step "OK" clicks the dialog's button of that caption,
+    ''' "text|OK" first types the text into the dialog's box.
     ''' </summary>
-    Public Sub Answer(ByVal action As Action, ByVal button As String)
-        Dim before = Run(Function() Application.OpenForms.Cast(Of Form)().ToList())
+    Public Sub Answer(ByVal action As Action, ByVal ParamArray steps() As String)
+        Dim seen = Run(Function() Application.OpenForms.Cast(Of Form)().ToList())
         Dim done = Main.BeginInvoke(action)
-        Dim dialog As Form = Nothing
-        Assert.True(WaitFor(Function()
-                                dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(d) Not before.Contains(d) AndAlso d.Visible)
-                                Return dialog IsNot Nothing
-                            End Function), "no dialog opened")
-        Run(Sub() CType(Find(dialog, button), Button).PerformClick())
+        For Each s In steps
+            Dim dialog As Form = Nothing
+            Assert.True(WaitFor(Function()
+                                    dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(d) Not seen.Contains(d) AndAlso d.Visible)
+                                    Return dialog IsNot Nothing
+                                End Function), "no dialog for " + s)
+            seen.Add(dialog)
+            Dim parts = s.Split("|"c)
+            Run(Sub()
+                    If parts.Length > 1 Then Find(dialog, Function(c) TypeOf c Is TextBox).Text = parts(0)
+                    CType(Find(dialog, Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = parts.Last()), Button).PerformClick()
+                End Sub)
+        Next
         Main.EndInvoke(done)
     End Sub
 
-    Private Function Find(ByVal parent As Control, ByVal text As String) As Control
+    Private Function Find(ByVal parent As Control, ByVal match As Func(Of Control, Boolean)) As Control
         For Each c As Control In parent.Controls
-            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text Then Return c
-            Dim inner = Find(c, text)
+            If match(c) Then Return c
+            Dim inner = Find(c, match)
             If inner IsNot Nothing Then Return inner
         Next
         Return Nothing

@@ -1,0 +1,80 @@
+''' <summary>all_server_settings.ltx, radmin.ltx, the processor mask and the saved settings.</summary>
+Public Class ServerSettingsTests
+
+    Private Shared Function DataFolder() As String
+        Dim data = NewFolder()
+        Directory.CreateDirectory(Path.Combine(data, "Screenshots"))
+        Run(Sub()
+                Main.TextBox22.Text = data
+                Main.TextBox6.Text = Path.Combine(data, "Screenshots")
+            End Sub)
+        Return data
+    End Function
+
+    <Fact>
+    Public Sub StatusworldWritesReplacesReadsAndRemovesAKey()
+        Dim f = Main
+        Dim file = Path.Combine(DataFolder(), "all_server_settings.ltx")
+        Dim read = Function(key As String) As String
+                       Return Run(Function()
+                                      Form1.status = True
+                                      f.statusworld(key, False)
+                                      Return CStr(Form1.statusrezult)
+                                  End Function)
+                   End Function
+        Run(Sub()
+                Form1.statusrezult = "5" : f.statusworld("sv_a ", True)
+                Form1.statusrezult = "9" : f.statusworld("sv_b ", True)
+                Form1.statusrezult = "7" : f.statusworld("sv_a ", True)
+            End Sub)
+        Assert.Equal({"sv_a 7", "sv_b 9"}, IO.File.ReadAllLines(file))
+        Assert.Equal("9", read("sv_b "))
+        Run(Sub()
+                Form1.statusrezult = "kill_text" : f.statusworld("sv_a ", True)
+            End Sub)
+        Assert.Equal({"sv_b 9"}, IO.File.ReadAllLines(file))
+        Assert.Equal("", read("sv_a "))
+    End Sub
+
+    <Fact>
+    Public Sub RemoteAdminLoginWritesRadminAndTheLoginLine()
+        Dim f = Main
+        Dim data = DataFolder()
+        Run(Sub()
+                f.TextBox17.Text = "admin"
+                f.TextBox18.Text = "pass"
+            End Sub)
+        Assert.Equal({"[radmins]", "admin=pass"}, File.ReadAllLines(Path.Combine(data, "radmin.ltx")))
+        Assert.Contains("ra login admin pass", File.ReadAllLines(Path.Combine(data, "all_server_settings.ltx")))
+    End Sub
+
+    <Fact>
+    Public Sub CoreBoxesMakeTheServersProcessorMask()
+        Dim f = Main
+        Dim server = Process.Start("sleep", "30")
+        Try
+            Run(Sub()
+                    f.TabControl1.SelectedIndex = 2
+                    f.NumericUpDown21.Value = 3
+                    Form1.ProcessUser = server.Id
+                End Sub)
+            Assert.True(f.CheckBox38.Checked AndAlso f.CheckBox39.Checked)
+            Run(Sub() Raise(f.CheckBox39, "OnClick"))
+            Assert.Equal(1D, f.NumericUpDown21.Value)
+        Finally
+            Run(Sub() Form1.ProcessUser = 0)
+            server.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BoundValueIsSavedAndReadBack()
+        Dim f = Main
+        Run(Sub()
+                f.TextBox5.Text = "/games/server/bin"
+                My.MySettings.Default.Save()
+                My.MySettings.Default.Reload()
+            End Sub)
+        Assert.Equal("/games/server/bin", My.MySettings.Default.StalkerBin)
+    End Sub
+End Class
