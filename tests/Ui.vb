@@ -19,7 +19,10 @@ Public Module Ui
                                         ' rather than ending the test run.
                                         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
                                         AddHandler Application.ThreadException, Sub(s, e) Console.Error.WriteLine(e.Exception)
-                                        My.MySettings.Default.Reset()
+                                        ' Each run starts as a first start, without the settings an earlier run saved.
+                                        For Each p As Configuration.SettingsProperty In My.MySettings.Default.Properties
+                                            My.MySettings.Default(p.Name) = ComponentModel.TypeDescriptor.GetConverter(p.PropertyType).ConvertFromInvariantString(CStr(p.DefaultValue))
+                                        Next
                                         form = My.MyProject.Forms.Form1
                                         form.Show()
                                         shown.Set()
