@@ -11,7 +11,7 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        If My.Computer.FileSystem.FileExists(MestoPolojeniyaLTX + LTrim(RTrim(prov)) + ".ltx") Then
+        If My.Computer.FileSystem.FileExists(MestoPolojeniyaLTX + "\" + LTrim(RTrim(prov)) + ".ltx") Then
             MsgBox("Такой файл уже существует. Укажите название не существующего файла")
             Exit Sub
         End If
