@@ -4,24 +4,15 @@ Public Class ConsoleTests
     <Fact>
     Public Sub VervUprQueuesCommandsAndARepeatOnlyReplacesItsValue()
         Dim f = Main
-        Try
-            Assert.True(WaitFor(Function() Not f.Timer5.Enabled))
-            Run(Sub()
-                    Form1.ProcessUser = Process.GetCurrentProcess().Id
-                    Form1.ProcessGame = Form1.ProcessUser
-                    f.VervUpr("sv_a", "1")
-                    f.VervUpr("sv_b", "2")
-                    f.VervUpr("sv_b", "3")
-                End Sub)
-            Assert.True(WaitFor(Function() Clipboard.GetText() = "sv_a 1"))
-            Assert.True(WaitFor(Function() Clipboard.GetText() = "sv_b 3"))
-        Finally
-            Assert.True(WaitFor(Function() Not f.Timer5.Enabled))
-            Run(Sub()
-                    Form1.ProcessUser = 0
-                    Form1.ProcessGame = 0
-                End Sub)
-        End Try
+        WhileServerRuns(Sub()
+                            Run(Sub()
+                                    f.VervUpr("sv_a", "1")
+                                    f.VervUpr("sv_b", "2")
+                                    f.VervUpr("sv_b", "3")
+                                End Sub)
+                            Assert.True(WaitFor(Function() Clipboard.GetText() = "sv_a 1"))
+                            Assert.True(WaitFor(Function() Clipboard.GetText() = "sv_b 3"))
+                        End Sub)
     End Sub
 
     <Fact>

@@ -14,24 +14,14 @@ Public Class JoinedHandlerTests
     <Fact>
     Public Sub CommandButtonsPasteTheirCommands()
         Dim f = Main
-        Try
-            Run(Sub()
-                    Form1.ProcessUser = Process.GetCurrentProcess().Id
-                    Form1.ProcessGame = Form1.ProcessUser
-                End Sub)
-            For Each b In {f.Button13, f.Button14, f.Button15, f.Button16, f.Button17, f.Button18, f.Button19, f.Button20}
-                Dim command = {"sv_votestop", "g_restart", "g_restart_fast", "sv_listplayers", "sv_listmaps", "sv_prevmap", "sv_nextmap", "g_swapteams"}(CInt(Mid(b.Name, 7)) - 13)
-                Assert.True(WaitFor(Function() Not f.Timer5.Enabled))
-                Run(Sub() Click(b))
-                Assert.True(WaitFor(Function() Clipboard.GetText() = command), command)
-            Next
-        Finally
-            Assert.True(WaitFor(Function() Not f.Timer5.Enabled))
-            Run(Sub()
-                    Form1.ProcessUser = 0
-                    Form1.ProcessGame = 0
-                End Sub)
-        End Try
+        WhileServerRuns(Sub()
+                            For Each b In {f.Button13, f.Button14, f.Button15, f.Button16, f.Button17, f.Button18, f.Button19, f.Button20}
+                                Dim command = {"sv_votestop", "g_restart", "g_restart_fast", "sv_listplayers", "sv_listmaps", "sv_prevmap", "sv_nextmap", "g_swapteams"}(CInt(Mid(b.Name, 7)) - 13)
+                                Assert.True(WaitFor(Function() Not f.Timer5.Enabled))
+                                Run(Sub() Click(b))
+                                Assert.True(WaitFor(Function() Clipboard.GetText() = command), command)
+                            Next
+                        End Sub)
     End Sub
 
     <Fact>

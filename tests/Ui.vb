@@ -126,6 +126,28 @@ Public Module Ui
         Return (game, data)
     End Function
 
+    ''' <summary>
+    ''' Runs the body while the program takes this test process for the running server and game, whose
+    ''' window it can activate, so console commands go through the clipboard; the queue is empty before
+    ''' and after.
+    ''' </summary>
+    Public Sub WhileServerRuns(ByVal body As Action)
+        Try
+            Assert.True(WaitFor(Function() Not Main.Timer5.Enabled))
+            Run(Sub()
+                    Form1.ProcessUser = Process.GetCurrentProcess().Id
+                    Form1.ProcessGame = Form1.ProcessUser
+                End Sub)
+            body()
+        Finally
+            Assert.True(WaitFor(Function() Not Main.Timer5.Enabled))
+            Run(Sub()
+                    Form1.ProcessUser = 0
+                    Form1.ProcessGame = 0
+                End Sub)
+        End Try
+    End Sub
+
     ''' <summary>Ends the stand-ins that run in the folder or below it.</summary>
     Public Sub KillUnder(ByVal folder As String)
         Process.Start("sh", "-c 'for p in $(pgrep -f ""xrEngine|stalker_ccs""); do case $(readlink /proc/$p/cwd) in " + folder + "*) kill $p;; esac; done'").WaitForExit()
