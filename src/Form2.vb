@@ -54,7 +54,7 @@ Public Class Form2
         Form1.CheckBox34.Checked = False
         Form1.Timer1.Enabled = False
         Form1.ListBox1.Items.Clear()
-        ' Disposing releases the lock on the file shown.
+        ' Disposing releases the picture shown.
         PictureBox1.BackgroundImage.Dispose()
         Me.Visible = False
         Me.Enabled = False
