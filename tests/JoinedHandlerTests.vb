@@ -64,20 +64,15 @@ Public Class JoinedHandlerTests
     <Fact>
     Public Sub PriorityBarSetsTheServersPriority()
         Dim f = Main
-        Dim server = Process.Start("sleep", "30")
-        Try
-            Run(Sub()
-                    Form1.ProcessUser = server.Id
-                    f.TrackBar13.Value = 3
-                    Raise(f.TrackBar13, "OnScroll")
-                End Sub)
-            Assert.Equal("Приоритет выше нормы", f.GroupBox37.Text)
-            server.Refresh()
-            Assert.Equal(ProcessPriorityClass.AboveNormal, server.PriorityClass)
-        Finally
-            Run(Sub() Form1.ProcessUser = 0)
-            server.Kill()
-        End Try
+        WithServer(Sub(server)
+                       Run(Sub()
+                               f.TrackBar13.Value = 3
+                               Raise(f.TrackBar13, "OnScroll")
+                           End Sub)
+                       Assert.Equal("Приоритет выше нормы", f.GroupBox37.Text)
+                       server.Refresh()
+                       Assert.Equal(ProcessPriorityClass.AboveNormal, server.PriorityClass)
+                   End Sub)
     End Sub
 
     <Fact>

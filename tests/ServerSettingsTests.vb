@@ -51,20 +51,15 @@ Public Class ServerSettingsTests
     <Fact>
     Public Sub CoreBoxesMakeTheServersProcessorMask()
         Dim f = Main
-        Dim server = Process.Start("sleep", "30")
-        Try
-            Run(Sub()
-                    f.TabControl1.SelectedIndex = 2
-                    f.NumericUpDown21.Value = 3
-                    Form1.ProcessUser = server.Id
-                End Sub)
-            Assert.True(f.CheckBox38.Checked AndAlso f.CheckBox39.Checked)
-            Run(Sub() Raise(f.CheckBox39, "OnClick"))
-            Assert.Equal(1D, f.NumericUpDown21.Value)
-        Finally
-            Run(Sub() Form1.ProcessUser = 0)
-            server.Kill()
-        End Try
+        WithServer(Sub(server)
+                       Run(Sub()
+                               f.TabControl1.SelectedIndex = 2
+                               f.NumericUpDown21.Value = 3
+                           End Sub)
+                       Assert.True(f.CheckBox38.Checked AndAlso f.CheckBox39.Checked)
+                       Run(Sub() Raise(f.CheckBox39, "OnClick"))
+                       Assert.Equal(1D, f.NumericUpDown21.Value)
+                   End Sub)
     End Sub
 
     <Fact>

@@ -148,6 +148,18 @@ Public Module Ui
         End Try
     End Sub
 
+    ''' <summary>Runs the body with a live process of its own as the program's server.</summary>
+    Public Sub WithServer(ByVal body As Action(Of Process))
+        Dim server = Process.Start("sleep", "30")
+        Try
+            Run(Sub() Form1.ProcessUser = server.Id)
+            body(server)
+        Finally
+            Run(Sub() Form1.ProcessUser = 0)
+            server.Kill()
+        End Try
+    End Sub
+
     ''' <summary>Ends the stand-ins that run in the folder or below it.</summary>
     Public Sub KillUnder(ByVal folder As String)
         Process.Start("sh", "-c 'for p in $(pgrep -f ""xrEngine|stalker_ccs""); do case $(readlink /proc/$p/cwd) in " + folder + "*) kill $p;; esac; done'").WaitForExit()
