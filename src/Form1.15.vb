@@ -56,8 +56,9 @@ Partial Public Class Form1
         ' such parse failure shows the text in white.
         If Err.Number <> 0 Then TextBox11.ForeColor = Color.White : Exit Sub
         ' RGB puts its first argument in the low byte, and FromArgb(Int32) reads blue from that
-        ' byte, so passing blue first lands each channel in its right place.
-        TextBox11.ForeColor = Color.FromArgb(RGB(b2, g, r))
+        ' byte, so passing blue first lands each channel in its right place. RGB leaves the alpha
+        ' byte 0, which Mono draws as invisible text, so the colour is made opaque.
+        TextBox11.ForeColor = Color.FromArgb(255, Color.FromArgb(RGB(b2, g, r)))
     End Sub
 
     Public Sub PravileEdit(ByVal a)

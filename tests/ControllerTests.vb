@@ -39,7 +39,7 @@ Public Class ControllerTests
         Dim f = Main
         Run(Sub() f.PravileEdit("%c[1,10,20,30]Правила"))
         Assert.Equal("Правила", f.TextBox11.Text)
-        Assert.Equal(Color.FromArgb(10, 20, 30).ToArgb() And &HFFFFFF, f.TextBox11.ForeColor.ToArgb() And &HFFFFFF)
+        Assert.Equal(Color.FromArgb(10, 20, 30).ToArgb(), f.TextBox11.ForeColor.ToArgb())
         Run(Sub() f.PravileEdit("%c[red]Правила"))
         Assert.Equal(Color.Red.ToArgb(), f.TextBox11.ForeColor.ToArgb())
         Assert.Equal(253, f.TextBox11.MaxLength)
