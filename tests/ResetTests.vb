@@ -41,8 +41,12 @@ Public Class ResetTests
         Dim xdg = NewFolder()
         ' A first start and close shows where the program keeps its settings.
         Dim first = StartProgram(xdg)
-        Sh("xdotool windowactivate --sync " + first.Window + " key alt+F4").WaitForExit()
-        Assert.True(first.Program.WaitForExit(20000))
+        Try
+            Sh("xdotool windowactivate --sync " + first.Window + " key alt+F4").WaitForExit()
+            Assert.True(first.Program.WaitForExit(20000))
+        Finally
+            If Not first.Program.HasExited Then first.Program.Kill()
+        End Try
         Dim config = Directory.GetFiles(xdg, "user.config", SearchOption.AllDirectories).Single()
         File.WriteAllText(config, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><configSections><sectionGroup name=""userSettings"" type=""System.Configuration.UserSettingsGroup, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089""><section name=""WindowsApplication6.My.MySettings"" type=""System.Configuration.ClientSettingsSection, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089"" requirePermission=""false"" /></sectionGroup></configSections><userSettings><WindowsApplication6.My.MySettings>" +
             "<setting name=""StalkerBin"" serializeAs=""String""><value>" + g.Game + "\bin</value></setting>" +
