@@ -78,11 +78,8 @@ Public Class JoinedHandlerTests
     <Fact>
     Public Sub VoteMoneyRemovalAndHailControlsWriteServerSettings()
         Dim f = Main
-        Dim data = NewFolder()
-        Directory.CreateDirectory(Path.Combine(data, "Screenshots"))
+        Dim data = DataFolder()
         Run(Sub()
-                f.TextBox22.Text = data
-                f.TextBox6.Text = Path.Combine(data, "Screenshots")
                 f.CheckBox35.Checked = Not f.CheckBox35.Checked
                 f.CheckBox35.Checked = True
                 f.TrackBar14.Value = 75

@@ -1,16 +1,6 @@
 ''' <summary>all_server_settings.ltx, radmin.ltx, the processor mask and the saved settings.</summary>
 Public Class ServerSettingsTests
 
-    Private Shared Function DataFolder() As String
-        Dim data = NewFolder()
-        Directory.CreateDirectory(Path.Combine(data, "Screenshots"))
-        Run(Sub()
-                Main.TextBox22.Text = data
-                Main.TextBox6.Text = Path.Combine(data, "Screenshots")
-            End Sub)
-        Return data
-    End Function
-
     <Fact>
     Public Sub StatusworldWritesReplacesReadsAndRemovesAKey()
         Dim f = Main

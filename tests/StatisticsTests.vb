@@ -2,15 +2,9 @@
 Public Class StatisticsTests
 
     Private Shared Function StatsFolder() As String
-        Dim data = NewFolder()
-        Directory.CreateDirectory(Path.Combine(data, "Screenshots"))
-        Dim stats = Path.Combine(data, "logs", "mp_stats", "srv")
+        Dim stats = Path.Combine(DataFolder(), "logs", "mp_stats", "srv")
         Directory.CreateDirectory(Path.Combine(stats, "games"))
-        Run(Sub()
-                Main.TextBox22.Text = data
-                Main.TextBox6.Text = Path.Combine(data, "Screenshots")
-                Main.TextBox2.Text = "srv"
-            End Sub)
+        Run(Sub() Main.TextBox2.Text = "srv")
         Dim player = Function(n As Integer, name As String, team As Integer) String.Join(vbCrLf, {"[player_" & n & "]", "artefacts = 2", "skipped = 0", "deaths = 4", "eye_kills = 1", "headshots = 3", "kills_in_row = 2", "rival_kills = 7", "self_kills = 0", "knife_kills = 1", "money = 5000", "online_time = 600", "ping = 45", "ip = 127.0.0.1", "name = " + name, "team = " & team, "hash = abc123", "rank = 2", "team_kills = 0"})
         File.WriteAllText(Path.Combine(stats, "online_dump.ltx"), String.Join(vbCrLf, {"[global]", "online_time_sec = 3725", "round_time_sec = 125", "players_total_cnt = 3", player(0, "Bob", 1), player(1, "Ann", 2)}) + vbCrLf)
         Return stats

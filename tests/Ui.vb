@@ -165,6 +165,17 @@ Public Module Ui
         Process.Start("sh", "-c 'for p in $(pgrep -f ""xrEngine|stalker_ccs""); do case $(readlink /proc/$p/cwd) in " + folder + "*) kill $p;; esac; done'").WaitForExit()
     End Sub
 
+    ''' <summary>An app-data folder of the test's own with its Screenshots folder, set as the program's.</summary>
+    Public Function DataFolder() As String
+        Dim data = NewFolder()
+        Directory.CreateDirectory(Path.Combine(data, "Screenshots"))
+        Run(Sub()
+                Main.TextBox22.Text = data
+                Main.TextBox6.Text = Path.Combine(data, "Screenshots")
+            End Sub)
+        Return data
+    End Function
+
     ''' <summary>A map file as mp\ holds it: level_name and level_ver lines, CRLF, past 255 characters.</summary>
     Public Sub WriteMap(ByVal folder As String, ByVal name As String, ByVal ver As String)
         File.WriteAllText(Path.Combine(folder, name + ".ltx"), "level_name = " + name + vbCrLf + "level_ver = " + ver + vbCrLf + New String("-"c, 255) + vbCrLf)
