@@ -89,19 +89,19 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If LTrim(RTrim(LCase(TextBox5.Text))) = "" Then MsgBox("Не указан путь к игре ") : Exit Sub
-        If My.Computer.FileSystem.DirectoryExists(LTrim(RTrim(LCase(TextBox5.Text)))) = False Then
+        If LTrim(RTrim(TextBox5.Text)) = "" Then MsgBox("Не указан путь к игре ") : Exit Sub
+        If My.Computer.FileSystem.DirectoryExists(LTrim(RTrim(TextBox5.Text))) = False Then
             Dim a = TabControl1.SelectedIndex
             TabControl1.SelectedIndex = 5
             TabControl1.SelectedIndex = a
         End If
-        If My.Computer.FileSystem.DirectoryExists(LTrim(RTrim(LCase(TextBox5.Text)))) = False Then MsgBox("Неправильно указан путь к игре" & TextBox5.Text) : Exit Sub
+        If My.Computer.FileSystem.DirectoryExists(LTrim(RTrim(TextBox5.Text))) = False Then MsgBox("Неправильно указан путь к игре" & TextBox5.Text) : Exit Sub
         SaveBat()
         ' The relative path "dedicated\xrEngine.exe" is resolved against the current directory, so
         ' this must be set before Process.Start.
-        My.Computer.FileSystem.CurrentDirectory = LTrim(RTrim(LCase(TextBox5.Text)))
+        My.Computer.FileSystem.CurrentDirectory = LTrim(RTrim(TextBox5.Text))
         On Error Resume Next
-        My.Computer.FileSystem.CurrentDirectory = LTrim(RTrim(LCase(TextBox5.Text)))
+        My.Computer.FileSystem.CurrentDirectory = LTrim(RTrim(TextBox5.Text))
         ' Characters 1 to 22 of TextBox1 are skipped and the rest becomes the server's arguments;
         ' text of 22 characters or fewer passes an empty argument string.
         ProcessUser = Process.Start("dedicated\xrEngine.exe", Mid(TextBox1.Text, 23, Len(TextBox1.Text))).Id
@@ -256,7 +256,12 @@ Partial Public Class Form1
         ProcessUser = 0
         ProcessGame = 0
         For i As Integer = 0 To procs.Length - 1
-            a = procs(i).ProcessName
+            Try
+                a = procs(i).ProcessName
+            Catch ex As InvalidOperationException
+                ' The process has ended since GetProcesses.
+                Continue For
+            End Try
             If InStr(UCase(a), UCase("xrEngine")) Then
                 ' Both server and client are named xrEngine; only the main module path tells them
                 ' apart. If several match, the last one in the list wins.

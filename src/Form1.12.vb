@@ -76,8 +76,8 @@ Partial Public Class Form1
         ' and 2 appears only in the long description.
         KonsolTD(i) = "mm_net_srv_reinforcement_type^0^2^^'Опции рождения'^'Опции рождения': 0 - Рождение, 1 - Подкрепление, 2 - Захват артефакта"
         i += 1
-        KonsolTD(i) = "mm_net_weather_rateofchange^0.000^100.000^^Опция 'Коэф. изменения погоды'^Опция 'Коэф. изменения погоды"" : n = n + 1"
-
+        KonsolTD(i) = "mm_net_weather_rateofchange^0.000^100.000^^Опция 'Коэф. изменения погоды'^Опция 'Коэф. изменения погоды'"
+        i += 1
         KonsolTD(i) = "mm_net_filter_empty^^^on/off^Фильтр 'Пустой'^Фильтр 'Пустой'"
         i += 1
         KonsolTD(i) = "mm_net_filter_full^^^on/off^Фильтр 'Полный'^Фильтр 'Полный'"
@@ -234,7 +234,7 @@ Partial Public Class Form1
         i += 1
         KonsolTD(i) = "sv_setenvtime^0.00^23.59^^Устанавливает время суток в игре^Устанавливает время суток в игре"
         i += 1
-        KonsolTD(i) = "sv_setweather^^map/night/morning/day/tuman/rain/evening/sun_shafts^^Устанавливает погоду^Устанавливает погоду"
+        KonsolTD(i) = "sv_setweather^^^map/night/morning/day/tuman/rain/evening/sun_shafts^Устанавливает погоду^Устанавливает погоду"
         i += 1
         KonsolTD(i) = "sv_shieldedbases^^^0/1^Включает неуязвимость игроков на своих базах в режимах AH и CTA^Включает неуязвимость игроков на своих базах в режимах AH и CTA"
         i += 1

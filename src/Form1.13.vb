@@ -128,9 +128,8 @@ label1:
         If NumericUpDown6.Enabled = True Then
             My.Computer.Clipboard.SetText(Koomandskons + z1 + Str(NumericUpDown6.Value))
         End If
-        ' Index 0 is never sent. The captions below map to console values; any other item goes as
-        ' shown.
-        If ComboBox2.Enabled = True And NumericUpDown6.Enabled = False AndAlso ComboBox2.SelectedIndex > 0 Then
+        ' The captions below map to console values; any other item goes as shown.
+        If ComboBox2.Enabled = True And NumericUpDown6.Enabled = False AndAlso ComboBox2.SelectedIndex >= 0 Then
             Dim z3
             z3 = ComboBox2.Items(ComboBox2.SelectedIndex)
             If z3 = "Всегда" Then

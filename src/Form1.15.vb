@@ -169,6 +169,7 @@ Partial Public Class Form1
                         Process.GetProcessById(ProcessUser).Dispose()
                         Process.GetProcessById(ProcessUser).Kill()
                         Err.Clear()
+                        My.Computer.FileSystem.CurrentDirectory = LTrim(RTrim(TextBox5.Text))
                         ProcessUser = Process.Start("dedicated\xrEngine.exe", Mid(TextBox1.Text, 23, Len(TextBox1.Text))).Id
 
                     Case 2

@@ -273,20 +273,35 @@ Partial Public Class Form1
         VervUpr("ra config_dump_all", "")
     End Sub
 
+    ''' <summary>TextBox17's login as radmin.ltx may hold it: "Radmin" in place of one with = / \ [ ] { }.</summary>
+    Private Function RadminLogin()
+        Dim Tdr
+        Tdr = TextBox17.Text
+        If InStr(Tdr, "=") <> 0 Or InStr(Tdr, "/") <> 0 Or InStr(Tdr, "\") <> 0 Or InStr(Tdr, "[") <> 0 Or InStr(Tdr, "]") <> 0 Or InStr(Tdr, "{") <> 0 Or InStr(Tdr, "}") <> 0 Then
+            Tdr = ""
+        End If
+        If Tdr = "" Then
+            Tdr = "Radmin"
+        End If
+        Return Tdr
+    End Function
+
+    ''' <summary>TextBox18's password as radmin.ltx may hold it: "" in place of one with = / \ [ ] { }.</summary>
+    Private Function RadminPassword()
+        Dim Tdr
+        Tdr = LTrim(RTrim(TextBox18.Text))
+        If InStr(Tdr, "=") <> 0 Or InStr(Tdr, "/") <> 0 Or InStr(Tdr, "\") <> 0 Or InStr(Tdr, "[") <> 0 Or InStr(Tdr, "]") <> 0 Or InStr(Tdr, "{") <> 0 Or InStr(Tdr, "}") <> 0 Then
+            Tdr = ""
+        End If
+        Return Tdr
+    End Function
+
     Private Sub TextBox17_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox17.TextChanged
         If TextBox22.Text = "" Then
             Exit Sub
         End If
         If actives = 1 Then
             Dim pathtext
-            Dim Tdr
-            Tdr = TextBox17.Text
-            If InStr(Tdr, "=") <> 0 Or InStr(Tdr, "/") <> 0 Or InStr(Tdr, "\") <> 0 Or InStr(Tdr, "[") <> 0 Or InStr(Tdr, "]") <> 0 Or InStr(Tdr, "{") <> 0 Or InStr(Tdr, "}") <> 0 Then
-                Tdr = ""
-            End If
-            If Tdr = "" Then
-                Tdr = "Radmin"
-            End If
 
             pathtext = TextBox22.Text + "\radmin.ltx"
             ' Nothing is written until both name and password are non-empty.
@@ -295,10 +310,10 @@ Partial Public Class Form1
                 ' "name=password".
                 FileOpen(4, pathtext, OpenMode.Output)
                 PrintLine(4, "[radmins]")
-                PrintLine(4, TextBox17.Text + "=" + TextBox18.Text)
+                PrintLine(4, RadminLogin() + "=" + RadminPassword())
                 FileClose(4)
                 ' The login is stored under "ra login " as "name password", separated by a space.
-                statusrezult = TextBox17.Text + " " + TextBox18.Text
+                statusrezult = RadminLogin() + " " + RadminPassword()
                 statusworld("ra login ", True)
             End If
 
@@ -311,19 +326,14 @@ Partial Public Class Form1
         End If
         If actives = 1 Then
             Dim pathtext
-            Dim Tdr
-            Tdr = LTrim(RTrim(TextBox18.Text))
-            If InStr(Tdr, "=") <> 0 Or InStr(Tdr, "/") <> 0 Or InStr(Tdr, "\") <> 0 Or InStr(Tdr, "[") <> 0 Or InStr(Tdr, "]") <> 0 Or InStr(Tdr, "{") <> 0 Or InStr(Tdr, "}") <> 0 Then
-                Tdr = ""
-            End If
 
             pathtext = TextBox22.Text + "\radmin.ltx"
             If TextBox17.Text <> "" And TextBox18.Text <> "" Then
                 FileOpen(9, pathtext, OpenMode.Output)
                 PrintLine(9, "[radmins]")
-                PrintLine(9, TextBox17.Text + "=" + TextBox18.Text)
+                PrintLine(9, RadminLogin() + "=" + RadminPassword())
                 FileClose(9)
-                statusrezult = TextBox17.Text + " " + TextBox18.Text
+                statusrezult = RadminLogin() + " " + RadminPassword()
                 statusworld("ra login ", True)
             End If
 

@@ -47,9 +47,8 @@ Partial Public Class Form1
                 statusrezult = "0"
             End If
 
-            ' TrackBar14 holds a percent and is sent as a fraction: 75 becomes "0.75".
-            statusrezult = LTrim(Str(TrackBar14.Value / 100))
             statusworld("sv_vote_participants ", True)
+            ' TrackBar14 holds a percent and is sent as a fraction: 75 becomes "0.75".
             statusrezult = LTrim(Str(TrackBar14.Value / 100))
             ' The caption shows the raw percent, e.g. 75%.
             GroupBox24.Text = "Процент голосов " & LTrim(Str(TrackBar14.Value)) & "%"
@@ -128,8 +127,7 @@ Partial Public Class Form1
 
 
     Private Sub ListBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox3.SelectedIndexChanged
-        ' Index -1 (no selection) also enables the buttons; their handlers recheck the selection.
-        If ListBox3.SelectedIndex <> 0 Then
+        If ListBox3.SelectedIndex >= 0 Then
             Button30.Enabled = True
             Button31.Enabled = True
         End If

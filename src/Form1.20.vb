@@ -48,6 +48,8 @@ Partial Public Class Form1
         GetDate = res
     End Function
     Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
+        ' Nothing chosen: the fields keep their values.
+        If ComboBox4.SelectedIndex = -1 Then Exit Sub
         Dim g = ComboBox4.SelectedIndex + 1
         Dim res = Int(fultime(g) Mod 60)
 

@@ -383,6 +383,8 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
+        ' Keystrokes that can't be sent are passed over, as in Timer5_Tick.
+        On Error Resume Next
         ' Focus must be on the target window before any key event, because keybd_event goes to
         ' whichever window is active.
         AppActivate(ProcessUser) 'изменение фокуса программы

@@ -26,13 +26,11 @@ Partial Public Class Form1
         If Result = DialogResult.OK Then
 
 
-            ' Lowercasing makes the check below case-insensitive, and the lowercased path is what
-            ' gets built on.
-            fsGamePath = LCase(FolderBrowserDialog1.SelectedPath)
+            fsGamePath = FolderBrowserDialog1.SelectedPath
 
-            ' A path containing "\serverappdata" anywhere is kept as is; otherwise that subfolder
-            ' is appended and created.
-            If InStr(fsGamePath, "\serverappdata") = 0 Then
+            ' A path containing "\serverappdata" anywhere, in any case, is kept as is; otherwise
+            ' that subfolder is appended and created.
+            If InStr(LCase(fsGamePath), "\serverappdata") = 0 Then
                 ' A drive root such as "c:\" already ends with a separator.
                 If Mid(StrReverse(fsGamePath), 1, 1) = "\" Then
                     fsGamePath = fsGamePath + "serverappdata"

@@ -18,20 +18,36 @@ Public Class ConsoleTests
     <Fact>
     Public Sub RangeListAndTextCommandsBuildCommandAndValue()
         Dim f = Main
+        DataFolder()
         Run(Sub()
-                f.ListBox2.SelectedItem = "Опция 'Макс. игроков'"
-                f.NumericUpDown6.Value = 10
+                f.ListBox2.SelectedItem = "Опция 'Коэф. изменения погоды'"
+                f.NumericUpDown6.Value = 5
             End Sub)
-        Assert.Equal("mm_net_srv_maxplayers 10", f.TextBox15.Text)
+        Assert.Equal("mm_net_weather_rateofchange 5", f.TextBox15.Text)
+        Assert.Contains("Фильтр 'Пустой'", f.ListBox2.Items.Cast(Of String)())
         Run(Sub()
                 f.ListBox2.SelectedItem = "Опция 'Выделенный сервер'"
                 f.ComboBox2.SelectedItem = "Нет"
             End Sub)
         Assert.Equal("mm_mm_net_srv_dedicated off", f.TextBox15.Text)
+        ' The first item of a list is a value like the others.
+        Run(Sub() f.ListBox2.SelectedItem = "Устанавливает режим уборки тел мертвых игроков")
+        Assert.Equal("sv_remove_corpse -1", f.TextBox15.Text)
+        Run(Sub()
+                f.ListBox2.SelectedItem = "Устанавливает погоду"
+                f.ComboBox2.SelectedItem = "rain"
+            End Sub)
+        Assert.Equal("sv_setweather rain", f.TextBox15.Text)
         Run(Sub()
                 f.ListBox2.SelectedItem = "Отправляет сообщение в игровой чат"
                 f.TextBox14.Text = "привет"
             End Sub)
         Assert.Equal("chat привет", f.TextBox15.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Button37LeavesTheProgramRunning()
+        Dim f = Main
+        WithServer(Sub(server) Run(Sub() Click(f.Button37)))
     End Sub
 End Class

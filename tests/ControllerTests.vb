@@ -63,10 +63,12 @@ Public Class ControllerTests
                 Click(f.Button32)
                 f.ComboBox4.SelectedIndex = 0
                 Click(f.Button33)
+                f.ComboBox4.SelectedIndex = 0
+                f.NumericUpDown18.Value = 1
                 f.SaveIniKontroler()
             End Sub)
-        Assert.Equal({"0лет. 0мес. 1дн. 0час. 0мин.", "0лет. 0мес. 0дн. 2час. 0мин."}, f.ComboBox4.Items.Cast(Of String)())
-        Assert.Contains("SetTimeBan=1440/120", File.ReadAllLines(Path.Combine(g.Game, "bin", "stalker_ccs.ini")))
+        Assert.Equal({"0лет. 0мес. 1дн. 0час. 1мин.", "0лет. 0мес. 0дн. 2час. 0мин."}, f.ComboBox4.Items.Cast(Of String)())
+        Assert.Contains("SetTimeBan=1441/120", File.ReadAllLines(Path.Combine(g.Game, "bin", "stalker_ccs.ini")))
     End Sub
 
     <Fact>
@@ -82,5 +84,8 @@ Public Class ControllerTests
                 Click(f.Button31)
             End Sub)
         Assert.Equal({"Спам"}, f.ListBox3.Items.Cast(Of String)())
+        Assert.False(f.Button30.Enabled OrElse f.Button31.Enabled)
+        Run(Sub() f.ListBox3.SelectedIndex = 0)
+        Assert.True(f.Button30.Enabled AndAlso f.Button31.Enabled)
     End Sub
 End Class

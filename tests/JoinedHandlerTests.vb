@@ -92,8 +92,13 @@ Public Class JoinedHandlerTests
                 f.TrackBar15.Value = 9
                 Raise(f.TrackBar15, "OnScroll")
             End Sub)
+        Run(Sub()
+                f.CheckBox35.Checked = False
+                f.RadioButton3.Checked = True
+                f.RadioButton1.Checked = True
+            End Sub)
         Dim lines = File.ReadAllLines(Path.Combine(data, "all_server_settings.ltx"))
-        For Each l In {"sv_vote_participants 1", "sv_vote_quota .75", "sv_vote_time 2", "sv_startteammoney 1 500", "sv_startteammoney 2 700", "sv_remove_corpse -1", "sv_remove_weapon 1", "sv_hail_to_winner_time 9"}
+        For Each l In {"sv_vote_participants 0", "sv_vote_quota .75", "sv_vote_time 2", "sv_startteammoney 1 500", "sv_startteammoney 2 700", "sv_remove_corpse -1", "sv_remove_weapon 1", "sv_hail_to_winner_time 9"}
             Assert.Contains(l, lines)
         Next
     End Sub

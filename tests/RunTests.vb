@@ -37,6 +37,35 @@ Public Class RunTests
     End Sub
 
     <Fact>
+    Public Sub Timer2RestartsACrashedServerWhileTheGameRuns()
+        Dim f = Main
+        Dim g = GameFolder()
+        OpenGame(g.Game)
+        Dim dedicated = Path.Combine(g.Game, "bin", "dedicated")
+        Try
+            Run(Sub() Click(f.Controls.Find("Button1", True)(0)))
+            CommandLine(dedicated)
+            File.Delete(Path.Combine(dedicated, "command_line.txt"))
+            Run(Sub()
+                    Click(f.Button2)
+                    f.CheckBox62.Checked = True
+                    Clipboard.SetText("stack trace:")
+                    Dim crashed = Process.GetProcessById(Form1.ProcessUser)
+                    crashed.Kill()
+                    crashed.WaitForExit()
+                    Raise(f.Timer2, "OnTick")
+                End Sub)
+            Assert.EndsWith(Launched(f), CommandLine(dedicated))
+        Finally
+            Run(Sub()
+                    f.CheckBox62.Checked = False
+                    f.BlockOffGame()
+                End Sub)
+            KillUnder(g.Game)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Button2AndButton21StartTheClient()
         Dim f = Main
         Dim g = GameFolder()

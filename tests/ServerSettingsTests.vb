@@ -30,12 +30,15 @@ Public Class ServerSettingsTests
     Public Sub RemoteAdminLoginWritesRadminAndTheLoginLine()
         Dim f = Main
         Dim data = DataFolder()
-        Run(Sub()
-                f.TextBox17.Text = "admin"
-                f.TextBox18.Text = "pass"
-            End Sub)
-        Assert.Equal({"[radmins]", "admin=pass"}, File.ReadAllLines(Path.Combine(data, "radmin.ltx")))
-        Assert.Contains("ra login admin pass", File.ReadAllLines(Path.Combine(data, "all_server_settings.ltx")))
+        ' A login that radmin.ltx can't hold is written as the check makes it, whichever box changes last.
+        For Each c In {({"admin", "pass"}, "admin=pass", "admin pass"), ({"ad=min", "s3cret"}, "Radmin=s3cret", "Radmin s3cret")}
+            Run(Sub()
+                    f.TextBox17.Text = c.Item1(0)
+                    f.TextBox18.Text = c.Item1(1)
+                End Sub)
+            Assert.Equal({"[radmins]", c.Item2}, File.ReadAllLines(Path.Combine(data, "radmin.ltx")))
+            Assert.Contains("ra login " + c.Item3, File.ReadAllLines(Path.Combine(data, "all_server_settings.ltx")))
+        Next
     End Sub
 
     <Fact>

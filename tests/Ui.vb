@@ -104,7 +104,7 @@ Public Module Ui
 
     ''' <summary>A new empty folder of the test's own.</summary>
     Public Function NewFolder() As String
-        Dim d = Path.Combine(Path.GetTempPath(), "wa6test", Guid.NewGuid().ToString("N"))
+        Dim d = Path.Combine(Path.GetTempPath(), "Wa6Test", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(d)
         Return d
     End Function
