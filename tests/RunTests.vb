@@ -94,6 +94,21 @@ Public Class RunTests
     End Sub
 
     <Fact>
+    Public Sub TestServAndGamePassesOverProcessesThatEnd()
+        Dim f = Main
+        Dim until = Date.Now.AddSeconds(3)
+        Dim churn = Threading.Tasks.Task.Run(Sub()
+                                                 Do While Date.Now < until
+                                                     Process.Start("true").WaitForExit()
+                                                 Loop
+                                             End Sub)
+        Do While Date.Now < until
+            Run(Sub() f.TestServAndGame())
+        Loop
+        churn.Wait()
+    End Sub
+
+    <Fact>
     Public Sub Button9StartsTheControllerWhichStartsTheServer()
         Dim f = Main
         Dim g = GameFolder()
