@@ -273,35 +273,26 @@ Partial Public Class Form1
         VervUpr("ra config_dump_all", "")
     End Sub
 
-    ''' <summary>TextBox17's login as radmin.ltx may hold it: "Radmin" in place of one with = / \ [ ] { }.</summary>
-    Private Function RadminLogin()
-        Dim Tdr
-        Tdr = TextBox17.Text
-        If InStr(Tdr, "=") <> 0 Or InStr(Tdr, "/") <> 0 Or InStr(Tdr, "\") <> 0 Or InStr(Tdr, "[") <> 0 Or InStr(Tdr, "]") <> 0 Or InStr(Tdr, "{") <> 0 Or InStr(Tdr, "}") <> 0 Then
-            Tdr = ""
-        End If
-        If Tdr = "" Then
-            Tdr = "Radmin"
-        End If
-        Return Tdr
-    End Function
-
-    ''' <summary>TextBox18's password as radmin.ltx may hold it: "" in place of one with = / \ [ ] { }.</summary>
-    Private Function RadminPassword()
-        Dim Tdr
-        Tdr = LTrim(RTrim(TextBox18.Text))
+    ''' <summary>The value, or "" in place of one with = / \ [ ] { }, which radmin.ltx can't hold.</summary>
+    Private Function RadminChecked(ByVal Tdr)
         If InStr(Tdr, "=") <> 0 Or InStr(Tdr, "/") <> 0 Or InStr(Tdr, "\") <> 0 Or InStr(Tdr, "[") <> 0 Or InStr(Tdr, "]") <> 0 Or InStr(Tdr, "{") <> 0 Or InStr(Tdr, "}") <> 0 Then
             Tdr = ""
         End If
         Return Tdr
     End Function
 
-    Private Sub TextBox17_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox17.TextChanged
+    Private Sub TextBox17_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox17.TextChanged, TextBox18.TextChanged
         If TextBox22.Text = "" Then
             Exit Sub
         End If
         If actives = 1 Then
             Dim pathtext
+            Dim Tdr, Parol
+            Tdr = RadminChecked(TextBox17.Text)
+            If Tdr = "" Then
+                Tdr = "Radmin"
+            End If
+            Parol = RadminChecked(LTrim(RTrim(TextBox18.Text)))
 
             pathtext = TextBox22.Text + "\radmin.ltx"
             ' Nothing is written until both name and password are non-empty.
@@ -310,30 +301,10 @@ Partial Public Class Form1
                 ' "name=password".
                 FileOpen(4, pathtext, OpenMode.Output)
                 PrintLine(4, "[radmins]")
-                PrintLine(4, RadminLogin() + "=" + RadminPassword())
+                PrintLine(4, Tdr + "=" + Parol)
                 FileClose(4)
                 ' The login is stored under "ra login " as "name password", separated by a space.
-                statusrezult = RadminLogin() + " " + RadminPassword()
-                statusworld("ra login ", True)
-            End If
-
-        End If
-    End Sub
-
-    Private Sub TextBox18_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox18.TextChanged
-        If TextBox22.Text = "" Then
-            Exit Sub
-        End If
-        If actives = 1 Then
-            Dim pathtext
-
-            pathtext = TextBox22.Text + "\radmin.ltx"
-            If TextBox17.Text <> "" And TextBox18.Text <> "" Then
-                FileOpen(9, pathtext, OpenMode.Output)
-                PrintLine(9, "[radmins]")
-                PrintLine(9, RadminLogin() + "=" + RadminPassword())
-                FileClose(9)
-                statusrezult = RadminLogin() + " " + RadminPassword()
+                statusrezult = Tdr + " " + Parol
                 statusworld("ra login ", True)
             End If
 
