@@ -33,14 +33,18 @@ Public Class StatisticsTests
         Dim lines = {"[wpn_usage_player_3]", "player_unique_digest = abc", "rank = 1", "money = 300", "deaths = 2", "eye_kills = 0", "headshots_kills = 1", "player_ip = 127.0.0.1", "ping = 50", "rival = 5", "totalshots = 40", "numweapons = 2", "a1 = 0", "a2 = 0", "a3 = 0", "a4 = 0", "name = Bob", "team = 1"}
         File.WriteAllText(Path.Combine(stats, "games", "game_1.ltx"), String.Join(vbCrLf, lines) + vbCrLf)
         Dim viewer As Form7 = Nothing
+        ' The viewer reads the log when it is activated, as a user's click on it does; the window
+        ' manager may not activate it on its own.
         Run(Sub()
                 Click(f.Button35)
                 viewer = My.MyProject.Forms.Form7
+                Raise(viewer, "OnActivated")
             End Sub)
-        Assert.True(WaitFor(Function() viewer.ListBox2.Items.Count = 1))
-        Assert.Equal("3:Bob", viewer.ListBox2.Items(0))
-        Run(Sub() viewer.ListBox2.SelectedIndex = 0)
-        Dim shown = viewer.ListBox1.Items.Cast(Of String)().ToList()
+        Assert.Equal({"3:Bob"}, viewer.ListBox2.Items.Cast(Of String)())
+        Dim shown = Run(Function()
+                            viewer.ListBox2.SelectedIndex = 0
+                            Return viewer.ListBox1.Items.Cast(Of String)().ToList()
+                        End Function)
         Run(Sub() viewer.Close())
         Assert.Contains("Ник 'Bob'", shown)
         Assert.Contains("Количество фрагов 5", shown)
