@@ -10,35 +10,28 @@ Public Class DeleteFileTests
     <Fact>
     Public Sub Button10EmptiesScreenshotsOrMovesPicturesToDatedFolder()
         Dim f = Main
-        Dim g = GameFolder()
-        Dim shots = Path.Combine(g.Data, "Screenshots")
-        Directory.CreateDirectory(shots)
+        Dim data = DataFolder()
+        Dim shots = Path.Combine(data, "Screenshots")
         FillShots(shots)
-        Run(Sub()
-                f.TextBox22.Text = g.Data
-                f.TextBox6.Text = shots
-                f.CheckBox49.Checked = False
-            End Sub)
+        Run(Sub() f.CheckBox49.Checked = False)
         Answer(Sub() Click(f.Button10), "Yes")
         Assert.Empty(Directory.GetFiles(shots))
         FillShots(shots)
         Run(Sub() f.CheckBox49.Checked = True)
         Answer(Sub() Click(f.Button10), "Yes")
         Assert.Empty(Directory.GetFiles(shots))
-        Assert.True(File.Exists(Path.Combine(g.Data, "screenshotsAll", CStr(Today), "b.jpg")))
+        Assert.True(File.Exists(Path.Combine(data, "screenshotsAll", CStr(Today), "b.jpg")))
     End Sub
 
     <Fact>
     Public Sub Timer2DeletesCrashDumpsPastTheLimit()
         Dim f = Main
-        Dim g = GameFolder()
-        Dim logs = Path.Combine(g.Data, "logs")
+        Dim logs = Path.Combine(DataFolder(), "logs")
         Directory.CreateDirectory(logs)
         For i = 1 To 3
             File.WriteAllText(Path.Combine(logs, "crash" & i & ".mdmp"), "dump")
         Next
         Run(Sub()
-                f.TextBox22.Text = g.Data
                 f.CheckBox46.Checked = True
                 f.NumericUpDown17.Value = 2
                 Raise(f.Timer2, "OnTick")

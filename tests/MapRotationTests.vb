@@ -3,13 +3,10 @@ Public Class MapRotationTests
     <Fact>
     Public Sub Form5EditsRotationAndLoadmapsReadsItBack()
         Dim f = Main
-        Dim game = NewFolder(), data = NewFolder()
-        Dim mp = Path.Combine(game, "mp")
+        Dim mp = Path.Combine(NewFolder(), "mp")
         Directory.CreateDirectory(mp)
         WriteMap(mp, "mp_pool", "1.2")
         WriteMap(mp, "mp_bath", "1.0")
-        Directory.CreateDirectory(Path.Combine(data, "Screenshots"))
-        Dim rot = Path.Combine(data, "maprot_list.ltx")
         Run(Sub()
                 f.TextBox22.Text = ""
                 f.TextBox9.Text = mp
@@ -17,12 +14,11 @@ Public Class MapRotationTests
                 f.MpRefresh()
                 f.ComboBox1.SelectedItem = "mp_bath"
             End Sub)
+        Dim rot = Path.Combine(DataFolder(), "maprot_list.ltx")
         File.WriteAllText(rot, "sv_addmap mp_bath/ver=1.0" + vbCrLf)
         Dim r As Form5 = Nothing
         Run(Sub()
                 r = My.MyProject.Forms.Form5
-                f.TextBox22.Text = data
-                f.TextBox6.Text = Path.Combine(data, "Screenshots")
                 Click(f.Button29)
                 r.ListBox1.SelectedItem = "mp_pool"
                 Click(r.Button1)

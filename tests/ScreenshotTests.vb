@@ -3,25 +3,22 @@ Imports System.Drawing.Imaging
 
 Public Class ScreenshotTests
 
-    Private Shared Function ShotsFolder() As String
-        Dim shots = Path.Combine(NewFolder(), "Screenshots")
-        Directory.CreateDirectory(shots)
+    Private Shared Sub ShotsFolder()
+        Dim shots = Path.Combine(DataFolder(), "Screenshots")
         For Each n In {"shot_a", "shot_b"}
             Using b As New Bitmap(8, 8)
                 b.Save(Path.Combine(shots, n + ".jpg"), ImageFormat.Jpeg)
             End Using
             File.WriteAllText(Path.Combine(shots, n + ".ltx"), "dump")
         Next
-        Return shots
-    End Function
+    End Sub
 
     <Fact>
     Public Sub ViewerShowsChosenPictureWrapsForwardAndZooms()
         Dim f = Main
-        Dim shots = ShotsFolder()
+        ShotsFolder()
         Dim viewer As Form2 = Nothing
         Run(Sub()
-                f.TextBox6.Text = shots
                 f.CheckBox32.Checked = True
                 f.CheckBox33.Checked = True
                 f.CheckBox34.Checked = True
