@@ -54,8 +54,8 @@ Public Class Form2
         Form1.CheckBox34.Checked = False
         Form1.Timer1.Enabled = False
         Form1.ListBox1.Items.Clear()
-        ' Disposing releases the picture shown.
-        PictureBox1.BackgroundImage.Dispose()
+        ' Disposing releases the picture shown, if one was.
+        If PictureBox1.BackgroundImage IsNot Nothing Then PictureBox1.BackgroundImage.Dispose()
         Me.Visible = False
         Me.Enabled = False
     End Sub
@@ -122,6 +122,8 @@ Public Class Form2
         ' Read through the file system rather than Image.FromFile, whose path does not go through
         ' the file system's mapping of backslashes under Mono.
         newImg = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(Form1.ListImage)))
+        ' The picture shown before is released.
+        If PictureBox1.BackgroundImage IsNot Nothing Then PictureBox1.BackgroundImage.Dispose()
         PictureBox1.BackgroundImage = newImg
 
     End Sub

@@ -28,8 +28,11 @@ Public Class ScreenshotTests
         Assert.Equal(2, names.Length)
         Assert.True(viewer.Visible)
         Assert.Equal(names(0), viewer.Text)
+        Dim first = viewer.PictureBox1.BackgroundImage
         Run(Sub() f.ListBox1.SelectedIndex = 1)
         Assert.Equal(names(1), viewer.Text)
+        ' The picture shown before is released.
+        Assert.Throws(Of ArgumentException)(Function() first.Width)
         Run(Sub() Click(viewer.Button2))
         Assert.Equal(names(0), viewer.Text)
         Run(Sub() f.CheckBox33.Checked = False)
@@ -38,5 +41,14 @@ Public Class ScreenshotTests
         Assert.Equal(ImageLayout.Zoom, viewer.PictureBox1.BackgroundImageLayout)
         Run(Sub() f.CheckBox34.Checked = False)
         Assert.False(viewer.Visible)
+        ' A viewer whose listed file was gone before it showed anything closes as well.
+        Run(Sub()
+                viewer.Dispose()
+                Form1.ListImage = Path.Combine(NewFolder(), "gone.jpg")
+                viewer = My.MyProject.Forms.Form2
+                viewer.Visible = True
+                viewer.Close()
+            End Sub)
+        Assert.True(viewer.IsDisposed)
     End Sub
 End Class
