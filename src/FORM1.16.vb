@@ -309,8 +309,8 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' Example: lines "A", "B", "", "C" are written as the map entry, "B", the map entry, "", "C".
-    ''' The first line is always replaced, and an empty line brings another map entry, after which
-    ''' the rest is copied unchanged.
+    ''' The first line is always replaced, and the first empty line brings another map entry, after
+    ''' which the rest is copied unchanged.
     ''' </summary>
     Sub writemaps(ByVal filers)
         Dim b, a
@@ -322,7 +322,7 @@ Partial Public Class Form1
         FileOpen(5, filers, OpenMode.Input)
         Do While Not EOF(5)
             b = LineInput(5)
-            If b = "" Then
+            If b = "" And a = 0 Then
                 a = 1
                 PrintLine(4, "sv_addmap " + map + "/ver=" + MapInfo(map, "ver"))
             End If

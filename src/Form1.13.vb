@@ -150,8 +150,8 @@ label1:
             My.Computer.Clipboard.SetText(Koomandskons + " " + z3)
         End If
         If ComboBox2.Enabled = True And NumericUpDown6.Enabled = True Then
-            ' Here the combo text is appended without that mapping.
-            My.Computer.Clipboard.SetText(Koomandskons + z1 + Str(NumericUpDown6.Value) + "," + ComboBox2.Items(ComboBox2.SelectedIndex))
+            ' The list's handler appends the chosen item's console value to the number.
+            ComboBox2_SelectedIndexChanged(ComboBox2, EventArgs.Empty)
         End If
         If TextBox14.Enabled = True Then
             My.Computer.Clipboard.SetText(Koomandskons + " " + TextBox14.Text)

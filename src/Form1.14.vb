@@ -50,8 +50,8 @@ Partial Public Class Form1
             Dobavl = LTrim(RTrim(a))
             If Dobavl = "" Then Exit Sub
             ' Takes everything after the first space, so "5 on" gives "on" and then "Да". With no
-            ' space the start position is 0, which Mid rejects.
-            PerdPoslSlovo = LTrim(RTrim(Mid(Dobavl, InStr(Dobavl, " "), Len(Dobavl))))
+            ' space the whole value is taken.
+            PerdPoslSlovo = LTrim(RTrim(Mid(Dobavl, InStr(Dobavl, " ") + 1, Len(Dobavl))))
             DobavlOut = PerdPoslSlovo
             If LTrim(RTrim(PerdPoslSlovo)) = "-1" Then
                 DobavlOut = "Всегда"
@@ -170,9 +170,9 @@ Partial Public Class Form1
             Probel = ""
         End If
         If NumericUpDown6.Enabled = True Then My.Computer.Clipboard.SetText(Koomandskons + Probel + Str(NumericUpDown6.Value))
-        ' When the list is enabled as well, this replaces the plain number on the clipboard with
-        ' "number,option".
-        If (ComboBox2.Enabled = True) And (NumericUpDown6.Enabled = True) Then My.Computer.Clipboard.SetText(Koomandskons + Probel + Str(NumericUpDown6.Value) + "," + ComboBox2.Items(ComboBox2.SelectedIndex))
+        ' When the list is enabled as well, the list's handler replaces the plain number on the
+        ' clipboard with "number,option".
+        If (ComboBox2.Enabled = True) And (NumericUpDown6.Enabled = True) Then ComboBox2_SelectedIndexChanged(ComboBox2, EventArgs.Empty)
         ' Shows what was last copied as a preview.
         TextBox15.Text = My.Computer.Clipboard.GetText
     End Sub

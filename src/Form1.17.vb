@@ -20,7 +20,7 @@ Partial Public Class Form1
             Exit Sub
         Else
             ' This exit leaves statusrezult unchanged, so in save mode the caller's value remains.
-            If My.Computer.FileSystem.DirectoryExists(TextBox6.Text) = False Then
+            If My.Computer.FileSystem.DirectoryExists(TextBox22.Text) = False Then
                 Exit Sub
             End If
         End If
@@ -33,9 +33,9 @@ Partial Public Class Form1
             statusrezult = ""
             Exit Sub
         Else
-            ' From here on, a runtime error skips to the next statement instead of stopping the
-            ' method.
-            On Error Resume Next
+            ' From here on, a runtime error closes the files and leaves the method; the settings
+            ' file is replaced only once its copy is whole.
+            On Error GoTo NeChitaetsya
         End If
         'чтение конфига
         Dim titr As Object
@@ -111,7 +111,9 @@ Partial Public Class Form1
             Else
             End If
         End If
-
+        Exit Sub
+NeChitaetsya:
+        FileClose(6, 7)
     End Sub
 
 

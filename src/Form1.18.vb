@@ -69,7 +69,8 @@ Partial Public Class Form1
         If Err.Number <> 0 Then
             BlockOffGame()
             MsgBox(Err.Description)
-        Else
+        ElseIf ProcessGame <> 0 Then
+            ' Only a started game is watched.
             BlockOnGame()
         End If
     End Sub

@@ -56,11 +56,11 @@ Partial Public Class Form1
         Dim ch, d, m, gg
 
         ' This splits fultime back into the units GetDate uses (30-day months, 12-month years),
-        ' with years taken Mod 199 to match the year field's 0 to 199 range.
+        ' with years taken Mod 200 to match the year field's 0 to 199 range.
         ch = Int((fultime(g) / 60) Mod 24)
         d = Int((fultime(g) / 60 / 24) Mod 30)
         m = Int((fultime(g) / 60 / 24 / 30) Mod 12)
-        gg = Int((fultime(g) / 60 / 24 / 30 / 12) Mod 199)
+        gg = Int((fultime(g) / 60 / 24 / 30 / 12) Mod 200)
 
         NumericUpDown18.Value = res
         NumericUpDown15.Value = ch
@@ -255,14 +255,14 @@ Partial Public Class Form1
                     ' runs from the key to the next carriage return.
                     kol = LCase(InputString(12, 255))
                     f = Mid(kol, InStr(kol, "level_name = ") + 13, Len(kol))
-                    MapInfo = Mid(f, 1, InStr(f, vbCr) - 1)
+                    If InStr(kol, "level_name = ") <> 0 Then MapInfo = Mid(f, 1, InStr(f, vbCr) - 1)
                     ' A missing name falls back to the map file's base name, and a missing version
                     ' or missing file falls back to "1.0".
                     If MapInfo = "" Then MapInfo = a
                 Case "ver"
                     kol = LCase(InputString(12, 255))
                     f = Mid(kol, InStr(kol, "level_ver = ") + 12, Len(kol))
-                    MapInfo = Mid(f, 1, InStr(f, vbCr) - 1)
+                    If InStr(kol, "level_ver = ") <> 0 Then MapInfo = Mid(f, 1, InStr(f, vbCr) - 1)
                     If MapInfo = "" Then MapInfo = "1.0"
             End Select
             FileClose(12)

@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' in front before any command is sent, and keys the operator types at the same time can
     ''' interleave with the simulated ones.
     ''' </summary>
-    <DllImport("user32.dll", SetLastError:=True)> Public Shared Sub keybd_event(ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
+    <DllImport("user32.dll", SetLastError:=True)> Public Shared Sub keybd_event(ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Integer, ByVal dwExtraInfo As IntPtr)
     End Sub
     Private Sub NumericUpDown21_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown21.ValueChanged
         cpuUpLoad()
@@ -416,12 +416,13 @@ Partial Public Class Form1
         Else
             AppActivate(ProcessUser) '   изменение фокуса программы
         End If
-        ' The target window could not be activated, so stop and reset the queue rather than send
-        ' keys to whatever window has focus.
+        ' The target window could not be activated, so stop and reset the queue, and put the
+        ' user's clipboard text back, rather than send keys to whatever window has focus.
         If Err.Number <> 0 Then
             Timer5.Enabled = False
             Coma = 0
             Timer5.Interval = 50
+            My.Computer.Clipboard.SetText(bufersave)
             Exit Sub
         End If
         Select Case NonDF

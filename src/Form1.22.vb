@@ -16,6 +16,9 @@ Partial Public Class Form1
             RoundTimeSec = 0
             tmp_rounds = 0
             FileOpen(22, readonlinedump, OpenMode.Input)
+            ' A dump that ends inside a player section, as while it is being written, ends the
+            ' reading there.
+            On Error GoTo KonecDampa
             ' -1 means no player section was seen, so the list is not rebuilt and the heading
             ' shows 0 players.
             IgrogNomer = -1
@@ -89,6 +92,8 @@ Partial Public Class Form1
                 KolvoIgrog = IgrogNomer
                 GroupBox53.Text = "Игроков на сервере " & Microsoft.VisualBasic.LTrim(Str(KolvoIgrog + 1))
             Loop
+KonecDampa:
+            On Error GoTo 0
             FileClose(22)
             Dim idx As Object
             idx = -1
@@ -100,9 +105,9 @@ Partial Public Class Form1
 
                 For i = 0 To KolvoIgrog
                     ' Columns are a 19-character name, then 4 characters each for IgrogRival and
-                    ' IgrogDead, then the ping. A value wider than its column gives Space a
-                    ' negative count, which raises an exception.
-                    player_name = LTrim(RTrim(IgrogName(i))) & Space(19 - Len(Microsoft.VisualBasic.LTrim(RTrim(IgrogName(i)))))
+                    ' IgrogDead, then the ping. A longer name pushes the columns right; a number
+                    ' wider than its column gives Space a negative count, which raises an exception.
+                    player_name = LTrim(RTrim(IgrogName(i))).PadRight(19)
                     player_name = player_name + Microsoft.VisualBasic.LTrim(Str(IgrogRival(i))) + Space(4 - Len(Microsoft.VisualBasic.LTrim(Str(IgrogRival(i)))))
                     player_name = player_name + Microsoft.VisualBasic.LTrim(Str(IgrogDead(i))) + Space(4 - Len(Microsoft.VisualBasic.LTrim(Str(IgrogDead(i)))))
                     player_name = player_name + Microsoft.VisualBasic.LTrim(Str(IgrogPing(i)))

@@ -118,6 +118,8 @@ Partial Public Class Form1
 
             Dim DirectoryName As String
             DirectoryName = foundFile
+            ' A read that failed before left file number 9 open.
+            FileClose(9)
             FileOpen(9, DirectoryName, OpenMode.Input)
             Do While Not EOF(9)
                 Line = LineInput(9)
@@ -335,21 +337,24 @@ Partial Public Class Form1
         ' A profile can be deleted only while ProcessUser is 0. The main fsgame.ltx is never
         ' deleted.
         If ProcessUser = 0 Then
-            fsgame = ""
             If ComboBox5.Text = "fsgame.ltx" Then
                 MsgBox("Не могу удалить основной сервер")
                 Exit Sub
             End If
             m = MsgBox("Вы точно хотите удалить " + ComboBox5.Text + " и все Файлы из '" + TextBox22.Text + "'", MsgBoxStyle.YesNo)
             If (m = MsgBoxResult.No) Then Exit Sub
+            fsgame = ""
 
-            My.Computer.FileSystem.DeleteFile(MestoPolojeniyaLTX & "\" & ComboBox5.Text, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+            ' The .ltx may lie in a subfolder, where LoadAllLTX found it.
+            My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.GetFiles(MestoPolojeniyaLTX, FileIO.SearchOption.SearchAllSubDirectories, ComboBox5.Text)(0), Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+            Dim udalit = TextBox22.Text
+            LoadAllLTX()
+            ' Selecting item 0 switches back to the main server profile. The switch backs up the
+            ' live files into the profile being left, so its folder goes only after it.
+            ComboBox5.SelectedIndex = 0
             ' Only the .ltx file goes to the Recycle Bin; the profile folder and everything in it
             ' are deleted.
-            My.Computer.FileSystem.DeleteDirectory(TextBox22.Text, Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
-            LoadAllLTX()
-            ' Selecting item 0 switches back to the main server profile.
-            ComboBox5.SelectedIndex = 0
+            My.Computer.FileSystem.DeleteDirectory(udalit, Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
         End If
     End Sub
 

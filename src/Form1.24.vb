@@ -4,7 +4,7 @@ Partial Public Class Form1
     Private Sub Button43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button43.Click
         fsgame = ""
 
-        Dim prov As Object = InputBox("Имя LTX файла")
+        Dim prov As Object = LTrim(RTrim(InputBox("Имя LTX файла")))
 
         ' Cancel and whitespace-only names both give an empty string, so nothing is created.
         If LTrim(RTrim(prov)) = "" Then

@@ -119,51 +119,51 @@ Partial Public Class Form1
         Else
             CheckBox45.Visible = False : CheckBox57.Visible = False
             ' Each core count below 8 caps both values at 2^cores - 1, one bit per visible core
-            ' checkbox. With 4 cores, values above 16 become 15.
-            If NumericUpDown22.Value > 128 Then NumericUpDown22.Value = 127
-            If NumericUpDown21.Value > 128 Then NumericUpDown21.Value = 127
+            ' checkbox. With 4 cores, values from 16 up become 15.
+            If NumericUpDown22.Value >= 128 Then NumericUpDown22.Value = 127
+            If NumericUpDown21.Value >= 128 Then NumericUpDown21.Value = 127
         End If
         If coresCPU >= 7 Then
             CheckBox44.Visible = True : CheckBox56.Visible = True
         Else
             CheckBox44.Visible = False : CheckBox56.Visible = False
-            If NumericUpDown22.Value > 64 Then NumericUpDown22.Value = 63
-            If NumericUpDown21.Value > 64 Then NumericUpDown21.Value = 63
+            If NumericUpDown22.Value >= 64 Then NumericUpDown22.Value = 63
+            If NumericUpDown21.Value >= 64 Then NumericUpDown21.Value = 63
         End If
         If coresCPU >= 6 Then
             CheckBox43.Visible = True : CheckBox55.Visible = True
         Else
             CheckBox43.Visible = False : CheckBox55.Visible = False
-            If NumericUpDown22.Value > 32 Then NumericUpDown22.Value = 31
-            If NumericUpDown21.Value > 32 Then NumericUpDown21.Value = 31
+            If NumericUpDown22.Value >= 32 Then NumericUpDown22.Value = 31
+            If NumericUpDown21.Value >= 32 Then NumericUpDown21.Value = 31
         End If
         If coresCPU >= 5 Then
             CheckBox42.Visible = True : CheckBox54.Visible = True
         Else
             CheckBox42.Visible = False : CheckBox54.Visible = False
-            If NumericUpDown22.Value > 16 Then NumericUpDown22.Value = 15
-            If NumericUpDown21.Value > 16 Then NumericUpDown21.Value = 15
+            If NumericUpDown22.Value >= 16 Then NumericUpDown22.Value = 15
+            If NumericUpDown21.Value >= 16 Then NumericUpDown21.Value = 15
         End If
         If coresCPU >= 4 Then
             CheckBox41.Visible = True : CheckBox53.Visible = True
         Else
             CheckBox41.Visible = False : CheckBox53.Visible = False
-            If NumericUpDown22.Value > 8 Then NumericUpDown22.Value = 7
-            If NumericUpDown21.Value > 8 Then NumericUpDown21.Value = 7
+            If NumericUpDown22.Value >= 8 Then NumericUpDown22.Value = 7
+            If NumericUpDown21.Value >= 8 Then NumericUpDown21.Value = 7
         End If
         If coresCPU >= 3 Then
             CheckBox40.Visible = True : CheckBox52.Visible = True
         Else
             CheckBox40.Visible = False : CheckBox52.Visible = False
-            If NumericUpDown22.Value > 4 Then NumericUpDown22.Value = 3
-            If NumericUpDown21.Value > 4 Then NumericUpDown21.Value = 3
+            If NumericUpDown22.Value >= 4 Then NumericUpDown22.Value = 3
+            If NumericUpDown21.Value >= 4 Then NumericUpDown21.Value = 3
         End If
         If coresCPU >= 2 Then
             CheckBox39.Visible = True : CheckBox51.Visible = True
         Else
             CheckBox39.Visible = False : CheckBox51.Visible = False
-            If NumericUpDown22.Value > 2 Then NumericUpDown22.Value = 1
-            If NumericUpDown21.Value > 2 Then NumericUpDown21.Value = 1
+            If NumericUpDown22.Value >= 2 Then NumericUpDown22.Value = 1
+            If NumericUpDown21.Value >= 2 Then NumericUpDown21.Value = 1
         End If
         If coresCPU >= 1 Then
             CheckBox38.Visible = True : CheckBox50.Visible = True
@@ -177,9 +177,9 @@ Partial Public Class Form1
         FormTestNewVersion()
         ' Chr(22) is the Ctrl+V control character.
         KeyEnter = ControlChars.CrLf : KeyPaste = Chr(22)
-        ' TextBox6 must contain "screenshots"; the folder before it becomes TextBox22. Example:
+        ' When TextBox6 contains "screenshots", the folder before it becomes TextBox22. Example:
         ' "C:\Game\screenshots" gives InStr 9, length 7, so "C:\Game".
-        If TextBox22.Text = "" And (TextBox6.Text = "") = False Then TextBox22.Text = Mid(TextBox6.Text, 1, InStr(LCase(TextBox6.Text), "screenshots") - 2)
+        If TextBox22.Text = "" And (TextBox6.Text = "") = False And InStr(LCase(TextBox6.Text), "screenshots") > 1 Then TextBox22.Text = Mid(TextBox6.Text, 1, InStr(LCase(TextBox6.Text), "screenshots") - 2)
         NastPoUmolchaniu()
 
     End Sub

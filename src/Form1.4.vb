@@ -372,9 +372,6 @@ Partial Public Class Form1
 
 
     Private Sub CheckBox12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox12.CheckedChanged
-        ' vote is saved here and restored at the end, so the option changes and Golosovanie below
-        ' leave vote as it was before the toggle.
-        VoteXX = vote
         If CheckBox12.Checked = False Then
             GroupBox21.Enabled = False
             CheckBox13.Enabled = False : CheckBox13.Checked = False
@@ -404,7 +401,6 @@ Partial Public Class Form1
         Else
             VervUpr("sv_vote_enabled", "0")
         End If
-        vote = VoteXX
     End Sub
     ''' <summary>
     ''' Vote options are bits 2 to 128 for CheckBox13 to CheckBox19. Bit 1 is not a box here; wow =
@@ -450,7 +446,7 @@ Partial Public Class Form1
             CheckBox13.Enabled = True : CheckBox14.Enabled = True : CheckBox15.Enabled = True : CheckBox16.Enabled = True : CheckBox17.Enabled = True : CheckBox18.Enabled = True : CheckBox19.Enabled = True
             If wow = 1 Then
                 CheckBox12.Checked = True
-                CheckBox13.Checked = True : CheckBox14.Enabled = True : CheckBox15.Enabled = True : CheckBox16.Enabled = True : CheckBox17.Enabled = True : CheckBox18.Enabled = True : CheckBox19.Enabled = True
+                CheckBox13.Checked = True : CheckBox14.Checked = True : CheckBox15.Checked = True : CheckBox16.Checked = True : CheckBox17.Checked = True : CheckBox18.Checked = True : CheckBox19.Checked = True
                 vote = "vote=1"
                 Exit Sub
             End If

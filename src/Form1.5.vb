@@ -228,9 +228,9 @@ Partial Public Class Form1
             Me.Cursor = Cursors.WaitCursor
             TextBox5.Text = ""
             TextBox5.Text = FolderBrowserDialog1.SelectedPath
-            If InStr(LCase(TextBox5.Text), "bin") <> 0 Then
-                ' Any chosen path containing "bin" anywhere, in any case, loses its last four
-                ' characters, so "C:\Game\bin" becomes "C:\Game".
+            If LCase(My.Computer.FileSystem.GetName(TextBox5.Text)) = "bin" Then
+                ' A chosen bin folder, in any case, loses its last four characters, so
+                ' "C:\Game\bin" becomes "C:\Game".
                 TextBox5.Text = Mid(TextBox5.Text, 1, Len(TextBox5.Text) - 4)
             End If
             ' This is taken before "\bin" is appended below, so fsgame.ltx is always looked for in

@@ -109,10 +109,10 @@ Partial Public Class Form1
                 If InStr(X, "estime=") Then
                     NumericUpDown1.Value = (Val(Mid(X, InStr(X, "estime=") + 7, Len(A))))
                     C = LTrim(Str(NumericUpDown1.Value))
-                    ' The minutes start after the hour's own digit count plus one for the colon,
-                    ' and Val stops at the colon when reading the hour. For example, "estime=9:05"
-                    ' gives C "9", minutes 5, D "05" and timemap "estime=9:05".
-                    NumericUpDown2.Value = (Val(Mid(X, InStr(X, "estime=") + 7 + Len(C) + 1, Len(A))))
+                    ' The minutes start after the colon that follows the hour, and Val stops at the
+                    ' colon when reading the hour. For example, "estime=09:05" gives C "9", minutes
+                    ' 5, D "05" and timemap "estime=9:05".
+                    NumericUpDown2.Value = (Val(Mid(X, InStr(InStr(X, "estime="), X, ":") + 1, Len(A))))
                     D = LTrim(Str(NumericUpDown2.Value))
                     If Len(D) = 1 Then D = "0" + D
                     timemap = "estime=" + C + ":" + D
@@ -412,8 +412,8 @@ Partial Public Class Form1
                 If statusrezult = "" Then statusrezult = "0.51"
                 ' The quota is a fraction shown as a percentage. For example, 0.51 shows 51%.
                 ' Anything over 100% falls back to 0.51.
-                If (Int(Val(statusrezult) * 100)) > 100 Then statusrezult = "0.51"
-                TrackBar14.Value = (Int(Val(statusrezult) * 100))
+                If (CInt(Val(statusrezult) * 100)) > 100 Then statusrezult = "0.51"
+                TrackBar14.Value = (CInt(Val(statusrezult) * 100))
                 GroupBox24.Text = "Процент голосов " & LTrim(Str(TrackBar14.Value)) & "%"
 
 

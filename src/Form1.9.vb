@@ -38,6 +38,8 @@ Partial Public Class Form1
         C = Mid(TextBox7.Text, 1, Len(TextBox7.Text) - 4) & ".ini"
         ChenPridmet(C)
         If My.Computer.FileSystem.FileExists(C) = True Then
+            ' A read that failed before left file number 1 open.
+            FileClose(1)
             FileOpen(1, C, OpenMode.Input)
             While Not EOF(1)
                 B = LineInput(1)
@@ -194,9 +196,9 @@ Partial Public Class Form1
                 If InStr(A, "mapitem") Then
                     ' The value after "=" loses its last four characters, then is split at its
                     ' last "/": "mapitem=a/b/c.txt" gives D = "c" and E = "a/b". A value with no
-                    ' "/" makes Mid get length -1 and throw.
+                    ' "/" gives D the whole value and E nothing.
                     C = StrReverse(Mid(B, InStr(B, "=") + 1, Len(B) - Len(Mid(B, 1, InStr(B, "="))) - 4))
-                    D = StrReverse(Mid(C, 1, InStr(C, "/") - 1))
+                    D = StrReverse(Mid(C, 1, InStr(C & "/", "/") - 1))
                     E = StrReverse(Mid(C, Len(D) + 2, Len(C)))
                     ' Incremented before storing, so entries start at row 1 and row 0 stays
                     ' unused; MapControler must already be allocated with enough rows for every

@@ -25,6 +25,7 @@ Public Class Form7
 
         If My.Computer.FileSystem.GetFiles(td, FileIO.SearchOption.SearchTopLevelOnly, "*.ltx").Count = 0 Then
             Close()
+            Exit Sub
         End If
 
         ' Only the calendar day is compared; the time of day is dropped.
@@ -44,7 +45,7 @@ Public Class Form7
 
         Me.Cursor = Cursors.Default
 
-        If FileDamp = "" Then Me.Dispose()
+        If FileDamp = "" Then Me.Dispose() : Exit Sub
 
         loadNik()
 
@@ -156,6 +157,8 @@ faa:
 
         ' File number 20 is also used by loaddamp, so the two must not run inside each other.
         FileOpen(20, FileDamp, OpenMode.Input)
+        ' A file that can't be opened is not read: the loop below would never end.
+        If Err.Number <> 0 Then Me.Cursor = Cursors.Default : Exit Sub
         Do While Not EOF(20)
             mystrOrig = LineInput(20)
 
@@ -254,6 +257,7 @@ faa:
         Me.Cursor = Cursors.WaitCursor
 
         FileOpen(20, FileDamp, OpenMode.Input)
+        If Err.Number <> 0 Then Me.Cursor = Cursors.Default : Exit Sub
 
         Do While Not EOF(20)
             mystrOrig = LineInput(20)

@@ -43,6 +43,11 @@ Public Class ConsoleTests
                 f.TextBox14.Text = "привет"
             End Sub)
         Assert.Equal("chat привет", f.TextBox15.Text)
+        ' Each of these commands is listed under its own name.
+        For Each c In {("Включить\выключить динамические источники света", "r1_dlights"), ("Включает сохранение загруженных скриншотов", "sv_savescreenshots"), ("Включает сохренение загруженных конфиг-дампов", "sv_saveconfigs"), ("Устанавливает фокус для эффекта Depth Of Field", "r2_dof_focus"), ("r2_sun_depth_near_scale", "r2_sun_depth_near_scale"), ("Выводит список всех действий, на которые можно назначить клавиши", "bind_list")}
+            Run(Sub() f.ListBox2.SelectedItem = c.Item1)
+            Assert.Equal(c.Item2, Split(f.TextBox15.Text, " ")(0))
+        Next
     End Sub
 
     <Fact>

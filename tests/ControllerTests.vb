@@ -8,6 +8,8 @@ Public Class ControllerTests
         Dim f = Main
         Dim g = GameFolder()
         Dim ini = Path.Combine(g.Game, "bin", "stalker_ccs.ini")
+        ' A map item may name its map alone.
+        File.AppendAllText(ini, "MapItem3=mp_firestation 1.0" + vbCrLf)
         OpenGame(g.Game)
         Assert.Equal(5000D, f.NumericUpDown5.Value)
         Assert.True(f.CheckBox26.Checked AndAlso f.CheckBox27.Checked AndAlso f.CheckBox29.Checked AndAlso Not f.CheckBox28.Checked)

@@ -58,6 +58,7 @@ Public Class DeleteFileTests
         Answer(Sub() Click(f.Button44), "Yes")
         Assert.False(File.Exists(Path.Combine(g.Game, "second.ltx")))
         Assert.False(File.Exists(Path.Combine(other, "user.ltx")))
+        Assert.False(Directory.Exists(other))
         Assert.Equal(g.Data, f.TextBox22.Text.TrimEnd("\"c))
     End Sub
 End Class

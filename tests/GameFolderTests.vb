@@ -3,7 +3,8 @@ Public Class GameFolderTests
     <Fact>
     Public Sub Button4FindsMapsAppDataAndScreenshots()
         Dim f = Main
-        Dim g = GameFolder()
+        ' Only a folder named bin is taken for the game's bin folder.
+        Dim g = GameFolder("cabin")
         OpenGame(g.Game)
         Assert.Equal(Path.Combine(g.Game, "bin"), f.TextBox5.Text.Replace("\", "/"))
         Assert.Equal(g.Data, f.TextBox22.Text)

@@ -29,10 +29,14 @@ Public Class LaunchLineTests
         Dim line = f.TextBox1.Text
         Assert.Equal("dedicated\xrEngine.exe -i -nosound -silent_error_mode -fsltx ..\fsgame.ltx -ltx ..\user.ltx -$sv_status -start server(mp_pool/dm/ver=1.2/battleye=1/estime=12:00/etimef=0.0/public=1/hname=MyServer/timelimit=0/vote=1/maxplayers=8/warmup=0/fraglimit=0/psw=secret/spectrmds=15/frcrspwn=0/portgs=5446/portsv=5445) client(localhost/portcl=5447/Name=Admin)", line)
         Run(Sub() f.SaveBat())
-        Assert.Contains(line, File.ReadAllLines(Path.Combine(g.Game, "bin", "Сервак.bat")))
+        Dim bat = Path.Combine(g.Game, "bin", "Сервак.bat")
+        Assert.Contains(line, File.ReadAllLines(bat))
+        ' An hour written with a leading zero is read as well.
+        File.WriteAllText(bat, File.ReadAllText(bat).Replace("estime=12:00", "estime=09:05"))
         Run(Sub()
                 f.RadioButton1.Checked = True
                 f.TextBox2.Text = "a/b"
+                f.CheckBox15.Checked = False
             End Sub)
         Assert.Contains("/hname=1/", f.TextBox1.Text)
         Run(Sub() f.LoadNastroiki())
@@ -41,7 +45,15 @@ Public Class LaunchLineTests
         Assert.Equal(8, f.TrackBar1.Value)
         Assert.Equal("secret", f.TextBox3.Text)
         Assert.Equal("MyServer", f.TextBox2.Text)
-        Assert.Equal(line, f.TextBox1.Text)
+        Assert.True(f.CheckBox15.Checked)
+        Assert.Equal(line.Replace("estime=12:00", "estime=9:05"), f.TextBox1.Text)
+        ' Voting turned off stays off in the lines made after.
+        Run(Sub()
+                f.CheckBox12.Checked = False
+                f.TextBox2.Text = "Other"
+            End Sub)
+        Assert.Contains("/vote=0/", f.TextBox1.Text)
+        Run(Sub() f.CheckBox12.Checked = True)
     End Sub
 
     <Fact>

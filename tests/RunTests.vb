@@ -81,6 +81,12 @@ Public Class RunTests
                                     Raise(f.Timer3, "OnTick")
                                     Return Form1.ProcessGame = 0
                                 End Function))
+            ' With no second exe nothing is started or watched.
+            Run(Sub()
+                    f.TextBox8.Text = Path.Combine(bin, "none.exe")
+                    Click(f.Button21)
+                End Sub)
+            Assert.False(f.Timer3.Enabled)
             Run(Sub()
                     File.Delete(Path.Combine(bin, "command_line.txt"))
                     f.TextBox8.Text = Path.Combine(bin, "xrEngine.exe")

@@ -5,6 +5,8 @@ Public Class ServerSettingsTests
     Public Sub StatusworldWritesReplacesReadsAndRemovesAKey()
         Dim f = Main
         Dim file = Path.Combine(DataFolder(), "all_server_settings.ltx")
+        ' The screenshots folder plays no part.
+        Run(Sub() f.TextBox6.Text = Path.Combine(NewFolder(), "gone"))
         Dim read = Function(key As String) As String
                        Return Run(Function()
                                       Form1.status = True

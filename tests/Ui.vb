@@ -112,11 +112,11 @@ Public Module Ui
     ''' <summary>
     ''' A game folder laid out as the start command lays it: the sample maps and app-data folder of
     ''' stubs/game, the stand-ins and the controller's .ini in bin\, and fsgame.ltx naming the app-data
-    ''' folder.
+    ''' folder; in a folder of the given name, if one is given.
     ''' </summary>
-    Public Function GameFolder() As (Game As String, Data As String)
+    Public Function GameFolder(Optional ByVal parent As String = "") As (Game As String, Data As String)
         Dim here = AppDomain.CurrentDomain.BaseDirectory
-        Dim game = Path.Combine(NewFolder(), "game"), data = Path.Combine(game, "appdata")
+        Dim game = Path.Combine(NewFolder(), parent, "game"), data = Path.Combine(game, "appdata")
         FileIO.FileSystem.CopyDirectory(Path.Combine(here, "game"), game)
         Directory.CreateDirectory(Path.Combine(game, "bin", "dedicated"))
         For Each f In {"xrEngine.exe", "dedicated/xrEngine.exe", "stalker_ccs.exe", "stalker_ccs.ini"}
