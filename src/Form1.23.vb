@@ -118,7 +118,7 @@ Partial Public Class Form1
 
             Dim DirectoryName As String
             DirectoryName = foundFile
-            ' A read that failed before left file number 9 open.
+            ' Closes file number 9 if a read that failed before left it open.
             FileClose(9)
             FileOpen(9, DirectoryName, OpenMode.Input)
             Do While Not EOF(9)

@@ -38,7 +38,7 @@ Partial Public Class Form1
         C = Mid(TextBox7.Text, 1, Len(TextBox7.Text) - 4) & ".ini"
         ChenPridmet(C)
         If My.Computer.FileSystem.FileExists(C) = True Then
-            ' A read that failed before left file number 1 open.
+            ' Closes file number 1 if a read that failed before left it open.
             FileClose(1)
             FileOpen(1, C, OpenMode.Input)
             While Not EOF(1)
