@@ -305,7 +305,6 @@ Partial Public Class Form1
     Public Shared KeyNazmi
     Public Shared Pitter
     Public Shared Form7Upr
-    Dim VoteXX
     Dim DinamicGame
     Dim Koomandskons
     Dim nickGamer
