@@ -23,7 +23,7 @@ Partial Public Class Form1
         ' InStr returns a 1-based position or 0, and any nonzero position counts as True. The
         ' leading slash keeps "/tdm/" from also matching the "/dm/" test below.
         If InStr(a, "/tdm/") Then
-            aHcAgdm()
+            Respawn()
             CheckBox11.Enabled = True
             RezimNabludatelay(-1)
             CheckBox20.Enabled = True
@@ -48,7 +48,7 @@ Partial Public Class Form1
             serv2 = "tdm"
         End If
         If InStr(a, "/dm/") Then
-            aHcAgdm()
+            Respawn()
             serv2 = "dm"
             CheckBox20.Enabled = False
             CheckBox21.Enabled = False
@@ -68,7 +68,7 @@ Partial Public Class Form1
             NumericUpDown3.Enabled = True
         End If
         If InStr(a, "/cta/") Then
-            aHcAgdm()
+            Respawn()
             CheckBox20.Enabled = True
             CheckBox21.Enabled = True
             CheckBox22.Enabled = True
@@ -86,7 +86,7 @@ Partial Public Class Form1
             serv2 = "cta"
         End If
         If InStr(a, "/ah/") Then
-            aHcAgdm()
+            Respawn()
             CheckBox20.Enabled = True
             CheckBox21.Enabled = True
             CheckBox22.Enabled = True

@@ -32,9 +32,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TrackBar6_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar6.Scroll
-        aHcAgdm()
+        Respawn()
     End Sub
-    Sub aHcAgdm()
+    Sub Respawn()
 
         ' The label is only set here for positive values; 0 and -1 get their own text below.
         If TrackBar6.Value > 0 Then
@@ -50,7 +50,7 @@ Partial Public Class Form1
             End If
             If TrackBar6.Value = -1 Then
                 ' Setting Value from code raises ValueChanged, not Scroll, so this does not
-                ' re-enter aHcAgdm.
+                ' re-enter Respawn.
                 TrackBar6.Value = 0
                 GroupBox12.Text = "Не возрождать"
                 frcrspwn = "frcrspwn=0"
