@@ -392,14 +392,14 @@ Partial Public Class Form1
         keybd_event(&H45, &H38, 8, 0)
         keybd_event(&H45, &H39, 8, 0)
         Sleep(2)
-        keybd_event(&H45, &H39, &H2, &H0)
-        keybd_event(&H45, &H38, &H2, &H0)
+        keybd_event(&H45, &H39, KEYEVENTF_KEYUP, 0)
+        keybd_event(&H45, &H38, KEYEVENTF_KEYUP, 0)
         Sleep(2)
-        keybd_event(&H12, &H0, 2, 0)
+        keybd_event(&H12, &H0, KEYEVENTF_KEYUP, 0)
         Sleep(2)
         keybd_event(&H45, 46, 8, 0)
         Sleep(2)
-        keybd_event(&H45, 46, &H2, &H0)
+        keybd_event(&H45, 46, KEYEVENTF_KEYUP, 0)
     End Sub
     Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         NonDF = NonDF + 1
@@ -436,13 +436,13 @@ Partial Public Class Form1
             Case 4
                 ' Keys are released in the reverse order of pressing. Flag 2 of keybd_event marks
                 ' a key-up and flag 8 sends the scan code.
-                keybd_event(&H45, &H2F, &H2, &H0)
-                keybd_event(&H45, &H1D, &H2, &H0)
-                keybd_event(&H11, &H0, &H2, &H0)
+                keybd_event(&H45, &H2F, KEYEVENTF_KEYUP, 0)
+                keybd_event(&H45, &H1D, KEYEVENTF_KEYUP, 0)
+                keybd_event(&H11, &H0, KEYEVENTF_KEYUP, 0)
             Case 5 'enter 
                 keybd_event(&H45, &H1C, 8, 0)
             Case 6
-                keybd_event(&H45, &H1C, &H2, &H0)
+                keybd_event(&H45, &H1C, KEYEVENTF_KEYUP, 0)
                 Timer5.Interval = 50
             Case 7
                 ' The queue is empty, so restore the saved clipboard text and return focus to this
