@@ -8,7 +8,7 @@ Partial Public Class Form1
         If (NumericUpDown6.Enabled = True) And (ComboBox2.Enabled = False) And (TextBox14.Enabled = False) Then
             ' Values outside Minimum..Maximum are skipped, because assigning them to Value would
             ' throw.
-            If Val(a) >= CType(NumericUpDown6.Minimum, Double) And Val(a) <= CType(NumericUpDown6.Maximum, Double) Then
+            If Val(a) >= NumericUpDown6.Minimum And Val(a) <= NumericUpDown6.Maximum Then
                 NumericUpDown6.Value = Val(a)
             End If
             If InStr(LTrim(RTrim(a)), " ") = 0 Then Exit Sub
