@@ -305,12 +305,10 @@ Partial Public Class Form1
     Public Shared KeyNazmi
     Public Shared Pitter
     Public Shared Form7Upr
-    Dim DinamicGame
     Dim Koomandskons
     Dim nickGamer
     Dim fsgame
     Dim Greek
-    Dim poiiii
 
     'Конфиг
     Dim KonsolId
@@ -347,10 +345,8 @@ Partial Public Class Form1
     Dim timelimit
     Dim psw
     Dim ffire
-    Dim cputim
     Dim actret
     Dim anum
-    Dim FileUserLtx
     Dim ColorPravila
 
     'для отбирки клавищ *и не: ( >)))@*
@@ -366,9 +362,6 @@ Partial Public Class Form1
 
 
 
-    Dim tookt
-    Dim tookt1
-    Dim droft
 
     Dim Coma
     Public Shared bufersave

@@ -5,14 +5,13 @@
 Public Class Form7
 
     Dim FileDamp
-    Dim Player(132)
 
     ''' <summary>
     ''' The hit columns are 0 boneid, 1 bonename, 2 deadly, 3 targetname (original case), 4 pos_0
     ''' and 5 pos_1, with one row per hit number N from "hit_N_". bpload is 0 while a load is still
     ''' collecting weapon names into ComboBox1, and 1 once ComboBox1 acts as a filter.
     ''' </summary>
-    Dim play, bpload, hit(100000, 5)
+    Dim bpload, hit(100000, 5)
 
     ''' <summary>
     ''' This runs on every activation, so the file search and the player list reload each time the
