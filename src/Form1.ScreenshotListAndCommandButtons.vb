@@ -1,7 +1,6 @@
 Imports System.IO
 Imports Microsoft.Win32
 Imports System.Net.Sockets
-Imports WindowsApplication6.Form11
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
