@@ -1,4 +1,3 @@
-Imports System.Drawing
 
 ''' <summary>The controller's .ini, its rules colour, ban durations and kick reasons.</summary>
 Public Class ControllerTests

@@ -1,4 +1,3 @@
-Imports System.Drawing
 
 ''' <summary>Handlers that had no Handles clause, raised as a user raises them.</summary>
 Public Class JoinedHandlerTests

@@ -1,5 +1,3 @@
-Imports System.Drawing
-Imports System.Drawing.Imaging
 
 Public Class ScreenshotTests
 

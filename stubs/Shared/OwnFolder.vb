@@ -1,5 +1,4 @@
 ' Part of the stand-ins for the game's programs: the folder a stand-in lies in.
-Imports System.IO
 
 Module OwnFolderOfStandIn
     ' The program starts a stand-in with a backslash path, which Mono maps to the file but keeps in

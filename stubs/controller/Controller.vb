@@ -2,8 +2,6 @@
 ' with " /wait " and the server's launch line. It starts that server command from its own folder,
 ' as the controller does, and waits for the server to end. Its settings file stalker_ccs.ini lies
 ' beside it.
-Imports System.Diagnostics
-Imports System.IO
 
 Module Controller
     Sub Main(ByVal args As String())

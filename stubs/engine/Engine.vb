@@ -2,8 +2,6 @@
 ' (bin\dedicated\xrEngine.exe) and as the game client (bin\xrEngine.exe). It writes the command
 ' line it was started with to command_line.txt beside itself, where a user can read what the
 ' program launched, and then runs until it is killed. Nothing more.
-Imports System.IO
-Imports System.Threading
 
 Module Engine
     Sub Main(ByVal args As String())
