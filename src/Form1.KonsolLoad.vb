@@ -30,9 +30,9 @@ Partial Public Class Form1
 
     Private Sub ListBox2_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ListBox2.SelectedIndexChanged
 label1:
-        Dim Ida1 = ListBox2.SelectedIndex
-        Dim v0 = Mid(KonsolTD(Ida1), 1, InStr(KonsolTD(Ida1), "^") - 1) 'cvar.ini
-        Dim v5 = Mid(KonsolTD(Ida1), InStr(KonsolTD(Ida1), "^") + 1, Len(KonsolTD(Ida1)))
+        Dim Chosen = ListBox2.SelectedIndex
+        Dim v0 = Mid(KonsolTD(Chosen), 1, InStr(KonsolTD(Chosen), "^") - 1) 'cvar.ini
+        Dim v5 = Mid(KonsolTD(Chosen), InStr(KonsolTD(Chosen), "^") + 1, Len(KonsolTD(Chosen)))
         Dim v2 = Mid(v5, 1, InStr(v5, "^") - 1) 'min
         v5 = Mid(v5, InStr(v5, "^") + 1, Len(v5))
         Dim v3 = Mid(v5, 1, InStr(v5, "^") - 1) 'max
@@ -59,7 +59,7 @@ label1:
                     ' This takes the text after the name, assuming the name starts the line. For
                     ' example, "sv_x 5" becomes " sv_x 5"; Mid from 6 (Len 4 + 2) gives " 5",
                     ' trimmed to "5".
-                    ConsolTDfile(Ida1) = RTrim(LTrim(Mid(z, Len(v0) + 2, Len(z)))) 'user.ltx
+                    ConsolTDfile(Chosen) = RTrim(LTrim(Mid(z, Len(v0) + 2, Len(z)))) 'user.ltx
                 End If
             End While
             FileClose(2)
@@ -76,7 +76,7 @@ label1:
                 x1 = UCase(z)
                 Dim zi As String = " "
                 If InStr(x1, zi + UCase(v0) + " ") <> 0 Then
-                    ConsolTDfile(Ida1) = RTrim(LTrim(Mid(z, Len(v0) + 2, Len(z)))) 'all_server_settings.ltx
+                    ConsolTDfile(Chosen) = RTrim(LTrim(Mid(z, Len(v0) + 2, Len(z)))) 'all_server_settings.ltx
                 End If
             End While
             FileClose(1)
@@ -106,7 +106,7 @@ label1:
             TextBox14.Enabled = False
             ComboLoad(v4)
         End If
-        PoUmolchaniu(ConsolTDfile(Ida1))
+        PoUmolchaniu(ConsolTDfile(Chosen))
 
         Koomandskons = v0
         ' A setting with no name moves to the next list entry and parses again from the top.

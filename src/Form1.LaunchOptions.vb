@@ -130,11 +130,11 @@ Partial Public Class Form1
         End If
         ' Str gives positive numbers a leading space, which LTrim removes. Minutes are padded to
         ' two digits and hours are not, so 7 and 5 become "7:05".
-        Dim cccz As String = LTrim(Str(NumericUpDown1.Value))
-        Dim ccczc As String = LTrim(Str(NumericUpDown2.Value))
-        If Len(ccczc) = 1 Then ccczc = "0" & ccczc
-        VervUpr("sv_setenvtime", cccz & ":" & ccczc)
-        timemap = "estime=" & cccz & ":" & ccczc
+        Dim Hours As String = LTrim(Str(NumericUpDown1.Value))
+        Dim Minutes As String = LTrim(Str(NumericUpDown2.Value))
+        If Len(Minutes) = 1 Then Minutes = "0" & Minutes
+        VervUpr("sv_setenvtime", Hours & ":" & Minutes)
+        timemap = "estime=" & Hours & ":" & Minutes
         bat()
     End Sub
     Private Sub NumericUpDown2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown2.ValueChanged
@@ -154,29 +154,29 @@ Partial Public Class Form1
         If NumericUpDown1.Value < 0 Then
             NumericUpDown1.Value = 23
         End If
-        Dim cccz As String = LTrim(Str(NumericUpDown1.Value))
-        Dim ccczc As String = LTrim(Str(NumericUpDown2.Value))
-        If Len(ccczc) = 1 Then ccczc = "0" & ccczc
-        VervUpr("sv_setenvtime", cccz & ":" & ccczc)
-        timemap = "estime=" & cccz & ":" & ccczc
+        Dim Hours As String = LTrim(Str(NumericUpDown1.Value))
+        Dim Minutes As String = LTrim(Str(NumericUpDown2.Value))
+        If Len(Minutes) = 1 Then Minutes = "0" & Minutes
+        VervUpr("sv_setenvtime", Hours & ":" & Minutes)
+        timemap = "estime=" & Hours & ":" & Minutes
         bat()
     End Sub
 
     Sub LoadTimeMap()
         ' Takes the five characters after "estime=" in TextBox1. "9:30/" gives hour 9 and minute
         ' 30, and Val stops at the slash.
-        Dim cccA As String = Mid(TextBox1.Text, InStr(TextBox1.Text, "estime=") + 7, 5)
-        Dim cccB As Object = Val(Mid(cccA, 1, InStr(cccA, ":") - 1))
-        Dim cccC As Object = Val(Mid(cccA, InStr(cccA, ":") + 1, 2))
-        TextBox1.Text = TextBox1.Text + "---" & cccA & "--" & Str(cccB) & "----" & Str(cccC)
+        Dim TimeText As String = Mid(TextBox1.Text, InStr(TextBox1.Text, "estime=") + 7, 5)
+        Dim TimeHour As Object = Val(Mid(TimeText, 1, InStr(TimeText, ":") - 1))
+        Dim TimeMinute As Object = Val(Mid(TimeText, InStr(TimeText, ":") + 1, 2))
+        TextBox1.Text = TextBox1.Text + "---" & TimeText & "--" & Str(TimeHour) & "----" & Str(TimeMinute)
         ' Assigning these values raises both ValueChanged handlers, which write sv_setenvtime and
         ' rebuild the command line.
-        NumericUpDown1.Value = cccB
-        NumericUpDown2.Value = cccC
-        Dim ccczc2 As String = LTrim(Str(NumericUpDown1.Value))
-        Dim ccczc3 As String = LTrim(Str(NumericUpDown2.Value))
-        If Len(ccczc3) = 1 Then ccczc3 = "0" & ccczc3
-        timemap = "estime=" & ccczc2 & ":" & ccczc3
+        NumericUpDown1.Value = TimeHour
+        NumericUpDown2.Value = TimeMinute
+        Dim Hours As String = LTrim(Str(NumericUpDown1.Value))
+        Dim Minutes As String = LTrim(Str(NumericUpDown2.Value))
+        If Len(Minutes) = 1 Then Minutes = "0" & Minutes
+        timemap = "estime=" & Hours & ":" & Minutes
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged

@@ -438,14 +438,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CheckedListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox1.SelectedIndexChanged
-        Dim liGI, ii
-        liGI = CheckedListBox1.SelectedIndex
+        Dim ChosenItem, ii
+        ChosenItem = CheckedListBox1.SelectedIndex
 
         ' The cap is 30 banned items. With 31 checked, the label asks to remove 1, the selected
         ' item is unchecked, and DenyObject keeps its old value.
         If 30 - CheckedListBox1.CheckedIndices.Count < 0 Then
             GroupBox28.Text = "Запрещеные предметы: " + LTrim(Str(0 - (30 - CheckedListBox1.CheckedIndices.Count))) + " Убери"
-            CheckedListBox1.SetItemChecked(liGI, False)
+            CheckedListBox1.SetItemChecked(ChosenItem, False)
         Else
             GroupBox28.Text = "Запрещеные предметы: " + LTrim(Str(30 - CheckedListBox1.CheckedIndices.Count)) + " Осталось"
 

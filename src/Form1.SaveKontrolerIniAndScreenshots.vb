@@ -183,14 +183,14 @@ tondon:
                 CheckBox34.Checked = False
                 Exit Sub
             End If
-            Greek = 0
+            ListFilled = 0
             Pitter = 0
             Form2.Enabled = True
             Timer1.Enabled = True
             Form2.Visible = True
             LoadSkreen()
         Else
-            Greek = 0
+            ListFilled = 0
             ListBox1.Items.Clear()
             Timer1.Enabled = False
             Form2.Visible = False

@@ -13,9 +13,9 @@ Partial Public Class Form1
         ' new screenshots.
         Dim i As Object = My.Computer.FileSystem.GetFiles(TextBox6.Text, FileIO.SearchOption.SearchTopLevelOnly, "*.jpg").Count
         If i = ListBox1.Items.Count Then
-            ' Greek is set only here, so the first fill adds names without loading a picture and
+            ' ListFilled is set only here, so the first fill adds names without loading a picture and
             ' later additions load one.
-            Greek = 1
+            ListFilled = 1
             Exit Sub
         End If
         For j As Object = 0 To i - 1
@@ -23,18 +23,18 @@ Partial Public Class Form1
             For jju As Object = 0 To ListBox1.Items.Count - 1
                 ' Indexes the file list by j on each call, which relies on GetFiles returning the
                 ' same order every time.
-                Dim Ololo As Object = My.Computer.FileSystem.GetFiles(TextBox6.Text, FileIO.SearchOption.SearchTopLevelOnly, "*.jpg")(j)
-                Dim File01 As Object = My.Computer.FileSystem.GetName(Ololo)
+                Dim FilePath As Object = My.Computer.FileSystem.GetFiles(TextBox6.Text, FileIO.SearchOption.SearchTopLevelOnly, "*.jpg")(j)
+                Dim File01 As Object = My.Computer.FileSystem.GetName(FilePath)
                 If ListBox1.Items(jju) = File01 Then
                     k = 1
 
                 End If
             Next
             If k = 0 Then
-                Dim Ololo As Object = My.Computer.FileSystem.GetFiles(TextBox6.Text, FileIO.SearchOption.SearchTopLevelOnly, "*.jpg")(j)
-                Dim File01 As Object = My.Computer.FileSystem.GetName(Ololo)
+                Dim FilePath As Object = My.Computer.FileSystem.GetFiles(TextBox6.Text, FileIO.SearchOption.SearchTopLevelOnly, "*.jpg")(j)
+                Dim File01 As Object = My.Computer.FileSystem.GetName(FilePath)
                 ListBox1.Items.Add(File01)
-                If Greek = 1 Then
+                If ListFilled = 1 Then
                     If CheckBox31.Checked Then
                         ' With CheckBox31 checked the newest added file is shown; otherwise Pitter
                         ' keeps the earlier selection.

@@ -275,12 +275,12 @@ NeChitaetsya:
         VervUpr("ra config_dump_all", "")
     End Sub
 
-    ''' <summary>The value, or "" in place of one with = / \ [ ] { }, which radmin.ltx can't hold.</summary>
-    Private Function RadminChecked(ByVal Tdr)
-        If InStr(Tdr, "=") <> 0 Or InStr(Tdr, "/") <> 0 Or InStr(Tdr, "\") <> 0 Or InStr(Tdr, "[") <> 0 Or InStr(Tdr, "]") <> 0 Or InStr(Tdr, "{") <> 0 Or InStr(Tdr, "}") <> 0 Then
-            Tdr = ""
+    ''' <summary>The text, or "" in place of one with = / \ [ ] { }, which radmin.ltx can't hold.</summary>
+    Private Function RadminChecked(ByVal text)
+        If InStr(text, "=") <> 0 Or InStr(text, "/") <> 0 Or InStr(text, "\") <> 0 Or InStr(text, "[") <> 0 Or InStr(text, "]") <> 0 Or InStr(text, "{") <> 0 Or InStr(text, "}") <> 0 Then
+            text = ""
         End If
-        Return Tdr
+        Return text
     End Function
 
     Private Sub TextBox17_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox17.TextChanged, TextBox18.TextChanged
@@ -289,10 +289,10 @@ NeChitaetsya:
         End If
         If actives = 1 Then
             Dim pathtext
-            Dim Tdr, Parol
-            Tdr = RadminChecked(TextBox17.Text)
-            If Tdr = "" Then
-                Tdr = "Radmin"
+            Dim Login, Parol
+            Login = RadminChecked(TextBox17.Text)
+            If Login = "" Then
+                Login = "Radmin"
             End If
             Parol = RadminChecked(LTrim(RTrim(TextBox18.Text)))
 
@@ -303,10 +303,10 @@ NeChitaetsya:
                 ' "name=password".
                 FileOpen(4, pathtext, OpenMode.Output)
                 PrintLine(4, "[radmins]")
-                PrintLine(4, Tdr + "=" + Parol)
+                PrintLine(4, Login + "=" + Parol)
                 FileClose(4)
                 ' The login is stored under "ra login " as "name password", separated by a space.
-                statusrezult = Tdr + " " + Parol
+                statusrezult = Login + " " + Parol
                 statusworld("ra login ", True)
             End If
 

@@ -308,7 +308,7 @@ Partial Public Class Form1
     Dim Koomandskons
     Dim nickGamer
     Dim fsgame
-    Dim Greek
+    Dim ListFilled
 
     'Конфиг
     Dim KonsolId
