@@ -77,8 +77,8 @@ Public Class Form7
     ''' </summary>
     Sub doload(ByVal ret, ByVal pushka)
         On Error Resume Next
-        Dim bomb
-        Dim lasta, q, lastb, w
+        Dim Distance
+        Dim lasta, x2, lastb, y2
         Dim strp = "--------"
 
         Dim totally = LTrim(RTrim(Mid(pushka, 8, Len(pushka))))
@@ -93,7 +93,7 @@ Public Class Form7
             If ComboBox1.Items.Contains(totally) = False Then ComboBox1.Items.Add(totally)
         End If
 kand:
-        Dim rasst, o, p, r, ploho, ploho2, ploho3
+        Dim x1, y1, z1, z2, dx, dy, dz
         Me.Cursor = Cursors.WaitCursor
 
         For i = 0 To ret
@@ -114,25 +114,25 @@ kand:
                 ' Coordinates are "x, y, z". Val stops at the first comma, giving x; the text
                 ' after the first comma gives y; the text after the last comma gives z. Example:
                 ' "1.5, 2, 3" gives 1.5, 2 and 3. Val always reads "." as the decimal point.
-                rasst = Val(Mid(lasta, 1, Len(lasta)))
-                o = Val(Mid(lasta, InStr(lasta, ",") + 1, Len(lasta)))
-                p = Val(StrReverse(Mid(StrReverse(lasta), 1, InStr(StrReverse(lasta), ",") - 1)))
-                q = Val(Mid(lastb, 1, Len(lastb)))
-                w = Val(Mid(lastb, InStr(lastb, ",") + 1, Len(lastb)))
-                r = Val(StrReverse(Mid(StrReverse(lastb), 1, InStr(StrReverse(lastb), ",") - 1)))
+                x1 = Val(Mid(lasta, 1, Len(lasta)))
+                y1 = Val(Mid(lasta, InStr(lasta, ",") + 1, Len(lasta)))
+                z1 = Val(StrReverse(Mid(StrReverse(lasta), 1, InStr(StrReverse(lasta), ",") - 1)))
+                x2 = Val(Mid(lastb, 1, Len(lastb)))
+                y2 = Val(Mid(lastb, InStr(lastb, ",") + 1, Len(lastb)))
+                z2 = Val(StrReverse(Mid(StrReverse(lastb), 1, InStr(StrReverse(lastb), ",") - 1)))
 
-                ploho = rasst - q
-                ploho2 = o - w
-                ploho3 = p - r
+                dx = x1 - x2
+                dy = y1 - y2
+                dz = z1 - z2
 
-                If ploho <= 0 Then ploho = +ploho
-                If ploho2 <= 0 Then ploho2 = +ploho2
-                If ploho3 <= 0 Then ploho3 = +ploho3
+                If dx <= 0 Then dx = +dx
+                If dy <= 0 Then dy = +dy
+                If dz <= 0 Then dz = +dz
                 ' Straight-line distance; (0,0,0) to (3,4,0) gives 5.
-                bomb = (ploho ^ 2 + ploho2 ^ 2 + ploho3 ^ 2) ^ 0.5
+                Distance = (dx ^ 2 + dy ^ 2 + dz ^ 2) ^ 0.5
                 ' Str puts a leading space before a positive number, which separates it from the
                 ' text.
-                ListBox1.Items.Add("На дистанции" + Str(CSng(bomb)) + " Метра")
+                ListBox1.Items.Add("На дистанции" + Str(CSng(Distance)) + " Метра")
             End If
 
             If CheckBox1.Checked = True Then
@@ -148,7 +148,7 @@ faa:
     Sub loadNik()
         On Error Resume Next
         Dim mystr, mystrOrig
-        Dim pod
+        Dim Nomer
 
         ListBox2.Items.Clear()
 
@@ -167,7 +167,7 @@ faa:
             ' "[wpn_usage_player_7]", Val("7]") gives 7. Headers containing "_wpn" are weapon
             ' sections, not players.
             If InStr(mystr, "[wpn_usage_player_") <> 0 And InStr(mystr, "_wpn") = 0 Then
-                pod = Val(Mid(mystr, 19, 3))
+                Nomer = Val(Mid(mystr, 19, 3))
                 ' The name is taken by position, as the 16th line after the header, not by its
                 ' key.
                 For i = 1 To 16
@@ -176,7 +176,7 @@ faa:
                 Next
                 ' loaddamp reads the id back from before the colon, so this "id:name" form must
                 ' stay.
-                ListBox2.Items.Add(LTrim(Str(pod)) + ":" + LTrim(RTrim(Mid(mystrOrig, InStr(mystrOrig, "=") + 2, Len(mystrOrig)))))
+                ListBox2.Items.Add(LTrim(Str(Nomer)) + ":" + LTrim(RTrim(Mid(mystrOrig, InStr(mystrOrig, "=") + 2, Len(mystrOrig)))))
                 mystrOrig = LineInput(20)
                 mystr = LCase(mystrOrig)
             End If
@@ -192,39 +192,39 @@ faa:
     ''' "l_upperarm" gives "левую руку".
     ''' </summary>
     Function telos(ByVal a)
-        Dim straf = 0
-        Dim pirat
-        If InStr(a, "l_") <> 0 Then pirat = "левую " : straf = 1
-        If InStr(a, "r_") <> 0 Then pirat = "правую " : straf = 1
-        If InStr(a, "thigh") <> 0 Then pirat = "бедро" : straf = 0
-        If InStr(a, "l_thigh") <> 0 Then pirat = "левое бедро" : straf = 0
-        If InStr(a, "r_thigh") <> 0 Then pirat = "правое бедро" : straf = 0
-        If InStr(a, "head") <> 0 Then pirat = pirat + "голову" : straf = 0
-        If InStr(a, "neck") <> 0 Then pirat = pirat + "шею" : straf = 0
-        If InStr(a, "spine") <> 0 Then pirat = pirat + "спину" : straf = 0
-        If InStr(a, "clavicle") <> 0 Then pirat = pirat + "ключицу" : straf = 0
-        If InStr(a, "calf") <> 0 Then pirat = pirat + "икру" : straf = 0
-        If InStr(a, "pelvis") <> 0 Then pirat = pirat + "таз" : straf = 0
-        If InStr(a, "arm") <> 0 Then pirat = pirat + "руку" : straf = 0
-        If InStr(a, "forearm") <> 0 Then pirat = "предплечье" : straf = 0
-        If InStr(a, "l_forearm") <> 0 Then pirat = "левое предплечье" : straf = 0
-        If InStr(a, "r_forearm") <> 0 Then pirat = "правое предплечье" : straf = 0
-        If InStr(a, "finger") <> 0 Then pirat = "палец руки" : straf = 0
-        If InStr(a, "l_finger") <> 0 Then pirat = "палец на левой руке" : straf = 0
-        If InStr(a, "r_finger") <> 0 Then pirat = "палец на правой руке" : straf = 0
-        If InStr(a, "toe") <> 0 Then pirat = "палец ноги" : straf = 0
-        If InStr(a, "l_toe") <> 0 Then pirat = "палец на левой ноге" : straf = 0
-        If InStr(a, "r_toe") <> 0 Then pirat = "палец на правой ноге" : straf = 0
-        If InStr(a, "hand") <> 0 Then pirat = "кисть" : straf = 0
-        If InStr(a, "l_hand") <> 0 Then pirat = "левую кисть" : straf = 0
-        If InStr(a, "r_hand") <> 0 Then pirat = "правую кисть" : straf = 0
+        Dim SideOnly = 0
+        Dim BodyPart
+        If InStr(a, "l_") <> 0 Then BodyPart = "левую " : SideOnly = 1
+        If InStr(a, "r_") <> 0 Then BodyPart = "правую " : SideOnly = 1
+        If InStr(a, "thigh") <> 0 Then BodyPart = "бедро" : SideOnly = 0
+        If InStr(a, "l_thigh") <> 0 Then BodyPart = "левое бедро" : SideOnly = 0
+        If InStr(a, "r_thigh") <> 0 Then BodyPart = "правое бедро" : SideOnly = 0
+        If InStr(a, "head") <> 0 Then BodyPart = BodyPart + "голову" : SideOnly = 0
+        If InStr(a, "neck") <> 0 Then BodyPart = BodyPart + "шею" : SideOnly = 0
+        If InStr(a, "spine") <> 0 Then BodyPart = BodyPart + "спину" : SideOnly = 0
+        If InStr(a, "clavicle") <> 0 Then BodyPart = BodyPart + "ключицу" : SideOnly = 0
+        If InStr(a, "calf") <> 0 Then BodyPart = BodyPart + "икру" : SideOnly = 0
+        If InStr(a, "pelvis") <> 0 Then BodyPart = BodyPart + "таз" : SideOnly = 0
+        If InStr(a, "arm") <> 0 Then BodyPart = BodyPart + "руку" : SideOnly = 0
+        If InStr(a, "forearm") <> 0 Then BodyPart = "предплечье" : SideOnly = 0
+        If InStr(a, "l_forearm") <> 0 Then BodyPart = "левое предплечье" : SideOnly = 0
+        If InStr(a, "r_forearm") <> 0 Then BodyPart = "правое предплечье" : SideOnly = 0
+        If InStr(a, "finger") <> 0 Then BodyPart = "палец руки" : SideOnly = 0
+        If InStr(a, "l_finger") <> 0 Then BodyPart = "палец на левой руке" : SideOnly = 0
+        If InStr(a, "r_finger") <> 0 Then BodyPart = "палец на правой руке" : SideOnly = 0
+        If InStr(a, "toe") <> 0 Then BodyPart = "палец ноги" : SideOnly = 0
+        If InStr(a, "l_toe") <> 0 Then BodyPart = "палец на левой ноге" : SideOnly = 0
+        If InStr(a, "r_toe") <> 0 Then BodyPart = "палец на правой ноге" : SideOnly = 0
+        If InStr(a, "hand") <> 0 Then BodyPart = "кисть" : SideOnly = 0
+        If InStr(a, "l_hand") <> 0 Then BodyPart = "левую кисть" : SideOnly = 0
+        If InStr(a, "r_hand") <> 0 Then BodyPart = "правую кисть" : SideOnly = 0
         ' Only a side prefix matched; the side word is joined to the name after its first two
         ' characters. A name that matches nothing is returned unchanged.
-        If pirat <> "" And straf = 1 Then
-            telos = pirat + Mid(a, 3, Len(a))
-        Else : If pirat = "" Then
+        If BodyPart <> "" And SideOnly = 1 Then
+            telos = BodyPart + Mid(a, 3, Len(a))
+        Else : If BodyPart = "" Then
                 telos = a
-            Else : telos = pirat
+            Else : telos = BodyPart
             End If
         End If
     End Function
