@@ -243,8 +243,6 @@ Partial Public Class Form1
         SaveIniKontroler()
     End Sub
     Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
-        Dim MainFormX = Me.Left + Me.Width / 2
-        Dim MainFormY = Me.Top + Me.Height / 2
         Form3.Left = Me.Left + 30
         Form3.Top = Me.Top + 100
         Form3.Visible = True

@@ -184,7 +184,7 @@ tondon:
                 Exit Sub
             End If
             ListFilled = 0
-            Pitter = 0
+            ScreenIndex = 0
             Form2.Enabled = True
             Timer1.Enabled = True
             Form2.Visible = True
@@ -212,15 +212,15 @@ tondon:
         End If
         ' Wraps the index by one step in either direction. With 5 files, 5 becomes 0 and -1
         ' becomes 4.
-        If Pitter > ListBox1.Items.Count - 1 Then
-            Pitter = 0
+        If ScreenIndex > ListBox1.Items.Count - 1 Then
+            ScreenIndex = 0
         End If
-        If Pitter < 0 Then
-            Pitter = ListBox1.Items.Count - 1
+        If ScreenIndex < 0 Then
+            ScreenIndex = ListBox1.Items.Count - 1
         End If
-        ListImage = TextBox6.Text + "\" + ListBox1.Items.Item(Pitter)
+        ListImage = TextBox6.Text + "\" + ListBox1.Items.Item(ScreenIndex)
         TextBox13.Text = ListImage
-        ListBox1.SelectedIndex = Pitter
+        ListBox1.SelectedIndex = ScreenIndex
         Form2.picLoad()
     End Sub
     ''' <summary>

@@ -36,12 +36,12 @@ Partial Public Class Form1
                 ListBox1.Items.Add(File01)
                 If ListFilled = 1 Then
                     If CheckBox31.Checked Then
-                        ' With CheckBox31 checked the newest added file is shown; otherwise Pitter
+                        ' With CheckBox31 checked the newest added file is shown; otherwise ScreenIndex
                         ' keeps the earlier selection.
-                        Pitter = ListBox1.Items.Count - 1
+                        ScreenIndex = ListBox1.Items.Count - 1
                     End If
-                    ListImage = TextBox6.Text & "\" + ListBox1.Items(Pitter)
-                    ListBox1.SelectedIndex = Pitter
+                    ListImage = TextBox6.Text & "\" + ListBox1.Items(ScreenIndex)
+                    ListBox1.SelectedIndex = ScreenIndex
                     Form2.picLoad()
                 End If
             End If
@@ -52,8 +52,8 @@ Partial Public Class Form1
         If CheckBox34.Checked = False Then
             Exit Sub
         End If
-        Pitter = ListBox1.SelectedIndex
-        ListImage = TextBox6.Text & "\" + ListBox1.Items(Form1.Pitter)
+        ScreenIndex = ListBox1.SelectedIndex
+        ListImage = TextBox6.Text & "\" + ListBox1.Items(Form1.ScreenIndex)
         Form2.picLoad()
     End Sub
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click

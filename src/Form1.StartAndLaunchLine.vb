@@ -16,8 +16,6 @@ Partial Public Class Form1
     ''' </summary>
     Public Shared CotalogLTX(21845) As Object
 
-    Private Property PROCESS_ALL_ACCESS() As Long
-    Private Property PROCESS_VM_READ() As Integer
     Public Sub NastPoUmolchaniu()
         ' If the folder in TextBox22 is missing, the saved fsgame setting and the box are reset.
         If My.Computer.FileSystem.DirectoryExists(TextBox22.Text) = False Then
@@ -32,7 +30,7 @@ Partial Public Class Form1
         status = False
         VkFiles()
         Konsol()
-        Pitter = 1
+        ScreenIndex = 1
         CheckBox33.Checked = True
 
 

@@ -302,9 +302,7 @@ Partial Public Class Form1
     Dim NonDF
     Dim Processder
     Public Shared ListImage
-    Public Shared KeyNazmi
-    Public Shared Pitter
-    Public Shared Form7Upr
+    Public Shared ScreenIndex
     Dim Koomandskons
     Dim nickGamer
     Dim fsgame

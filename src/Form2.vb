@@ -130,12 +130,12 @@ Public Class Form2
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' No bounds are checked here.
-        Form1.Pitter = Form1.Pitter - 1
+        Form1.ScreenIndex = Form1.ScreenIndex - 1
         Form1.LoadSkreen()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Form1.Pitter = Form1.Pitter + 1
+        Form1.ScreenIndex = Form1.ScreenIndex + 1
         Form1.LoadSkreen()
     End Sub
 End Class
