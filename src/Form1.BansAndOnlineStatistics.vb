@@ -31,11 +31,11 @@ Partial Public Class Form1
             Dim kol
             ' Each later entry moves down one slot over the removed one, so fultime stays aligned
             ' with the list items.
-            For kol = ComboBox4.SelectedIndex + 1 To haze
+            For kol = ComboBox4.SelectedIndex + 1 To TimeBanCount
                 fultime(kol) = fultime(kol + 1)
             Next
-            ' haze holds the number of stored intervals.
-            haze = haze - 1
+            ' TimeBanCount holds the number of stored intervals.
+            TimeBanCount = TimeBanCount - 1
             ComboBox4.Items.RemoveAt(ComboBox4.SelectedIndex)
         End If
     End Sub

@@ -181,19 +181,19 @@ Partial Public Class Form1
 
         s = SetTimeBan
         Dim c As Object = ""
-        ' haze counts the loaded entries and is the last used fultime index.
-        haze = 0
+        ' TimeBanCount counts the loaded entries and is the last used fultime index.
+        TimeBanCount = 0
 
         ComboBox4.Items.Clear()
 
         ' Starts at character 2, so the first character is never read. Each "/" closes one value
         ' and text after the last "/" is dropped: "x10/1440/" gives fultime(1) = 10, fultime(2) =
-        ' 1440, haze = 2.
+        ' 1440, TimeBanCount = 2.
         For pos As Integer = 2 To Len(s)
             If GetChar(s, pos) = "/" Then
-                haze = haze + 1
+                TimeBanCount = TimeBanCount + 1
 
-                fultime(haze) = Val(c)
+                fultime(TimeBanCount) = Val(c)
                 c = ""
             Else
                 c = c + GetChar(s, pos)
@@ -202,7 +202,7 @@ Partial Public Class Form1
         Next
         c = 0
         ' ComboBox4 item i - 1 pairs with fultime(i); the NumericUpDown handlers rely on this.
-        For i = 1 To haze
+        For i = 1 To TimeBanCount
             ' Values are minutes, split with 30-day months and 12-month years: 1500 gives 0 years,
             ' 0 months, 1 day, 1 hour, 0 minutes. Years wrap at 199.
             C5 = Int(fultime(i) Mod 60)
@@ -218,10 +218,10 @@ Partial Public Class Form1
 
     Private Sub Button32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button32.Click
         ComboBox4.Items.Add(LTrim(Str(NumericUpDown13.Value)) & "лет. " & LTrim(Str(NumericUpDown16.Value)) & "мес. " & LTrim(Str(NumericUpDown14.Value)) & "дн. " & LTrim(Str(NumericUpDown15.Value)) & "час. " & LTrim(Str(NumericUpDown18.Value)) & "мин.")
-        haze = haze + 1
+        TimeBanCount = TimeBanCount + 1
         ' Appends in step with the ComboBox4 item added above, keeping item n paired with
         ' fultime(n + 1).
-        fultime(haze) = GetDate(NumericUpDown13.Value, NumericUpDown16.Value, NumericUpDown14.Value, NumericUpDown15.Value, NumericUpDown18.Value)
+        fultime(TimeBanCount) = GetDate(NumericUpDown13.Value, NumericUpDown16.Value, NumericUpDown14.Value, NumericUpDown15.Value, NumericUpDown18.Value)
     End Sub
 
     Private Sub NumericUpDown18_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown18.ValueChanged

@@ -402,7 +402,7 @@ Partial Public Class Form1
         keybd_event(&H45, 46, KEYEVENTF_KEYUP, 0)
     End Sub
     Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
-        NonDF = NonDF + 1
+        KeyStep = KeyStep + 1
         ' Errors anywhere in this handler are swallowed. Err is checked only after window
         ' activation, so a missing window ends the sequence and drops every queued command.
         On Error Resume Next
@@ -425,7 +425,7 @@ Partial Public Class Form1
             My.Computer.Clipboard.SetText(bufersave)
             Exit Sub
         End If
-        Select Case NonDF
+        Select Case KeyStep
             Case 2
                 ' The key steps run on a 2 ms interval. Case 6 restores 50 ms before the next
                 ' command is picked up.
@@ -449,7 +449,7 @@ Partial Public Class Form1
                 ' form.
                 If Coma = 0 Then
                     Timer5.Enabled = False
-                    NonDF = 0
+                    KeyStep = 0
                     My.Computer.Clipboard.SetText(bufersave)
                     Activate()
                 Else
@@ -470,12 +470,12 @@ Partial Public Class Form1
                     ' Restarting at step 0 repeats the paste and enter sequence for the next
                     ' command. The tick for step 1 does nothing, so each command starts after one
                     ' idle tick at the 50 ms interval.
-                    NonDF = 0
+                    KeyStep = 0
                 End If
         End Select
     End Sub
     Public Sub KeyNomer()
-        NonDF = 0
+        KeyStep = 0
         ' Starting the timer is what actually sends the clipboard contents. Without a process id
         ' nothing is sent, and the clipboard is left as set.
         If ProcessUser <> 0 Then Timer5.Enabled = True

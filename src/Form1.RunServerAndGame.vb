@@ -72,7 +72,7 @@ Partial Public Class Form1
         My.Computer.FileSystem.CurrentDirectory = TextBox5.Text
         ' Shell returns a process id, but TestServAndGame below clears ProcessUser and ProcessGame
         ' and rescans, so the ids kept are the ones found by the scan.
-        Processder = Shell(TextBox7.Text & " /wait " & TextBox1.Text, 1, , 20)
+        ProcessController = Shell(TextBox7.Text & " /wait " & TextBox1.Text, AppWinStyle.NormalFocus, , 20)
         ' Gives the new process time to appear in the process list before the scan.
         Sleep(200)
         TestServAndGame()
@@ -134,13 +134,13 @@ Partial Public Class Form1
             ' "C:\Game\".
             My.Computer.FileSystem.CurrentDirectory = Mid(TextBox5.Text, 1, Len(TextBox5.Text) - 4)
             If My.Computer.FileSystem.FileExists("bin\xrEngine.exe") Then
-                ProcessGame = Shell("bin\xrEngine.exe", 1)
+                ProcessGame = Shell("bin\xrEngine.exe", AppWinStyle.NormalFocus)
             Else
                 Dim a = TabControl1.SelectedIndex
                 TabControl1.SelectedIndex = 5
                 TabControl1.SelectedIndex = a
                 If My.Computer.FileSystem.FileExists("bin\xrEngine.exe") Then
-                    ProcessGame = Shell("bin\xrEngine.exe", 1)
+                    ProcessGame = Shell("bin\xrEngine.exe", AppWinStyle.NormalFocus)
                 Else : Exit Sub
                 End If
             End If
@@ -167,14 +167,14 @@ Partial Public Class Form1
         If TextBox8.Text <> "" Then
             If My.Computer.FileSystem.FileExists(TextBox8.Text) Then
                 My.Computer.FileSystem.CurrentDirectory = TextBox5.Text
-                ProcessGame = Shell(TextBox8.Text, 1)
+                ProcessGame = Shell(TextBox8.Text, AppWinStyle.NormalFocus)
             Else
                 Dim a = TabControl1.SelectedIndex
                 TabControl1.SelectedIndex = 5
                 TabControl1.SelectedIndex = a
                 If My.Computer.FileSystem.FileExists(TextBox8.Text) Then
                     My.Computer.FileSystem.CurrentDirectory = TextBox5.Text
-                    ProcessGame = Shell(TextBox8.Text, 1)
+                    ProcessGame = Shell(TextBox8.Text, AppWinStyle.NormalFocus)
                 Else
                     Exit Sub
                 End If
@@ -222,7 +222,7 @@ Partial Public Class Form1
     End Sub
     Sub BlockOff()
         ProcessUser = 0
-        Processder = 0
+        ProcessController = 0
         Started = 0
         Timer2.Enabled = False
         Button38.Visible = True

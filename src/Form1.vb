@@ -299,8 +299,8 @@ Partial Public Class Form1
     Public Shared ProcessGame
     Dim KeyPaste
     Dim Started
-    Dim NonDF
-    Dim Processder
+    Dim KeyStep
+    Dim ProcessController
     Public Shared ListImage
     Public Shared ScreenIndex
     Dim Koomandskons
@@ -310,7 +310,7 @@ Partial Public Class Form1
 
     'Конфиг
     Dim KonsolId
-    Dim haze
+    Dim TimeBanCount
 
     'Отображение
     Dim cpuval
