@@ -63,8 +63,8 @@ Partial Public Class Form1
             End If
             If Not InStr(LCase(razdel), LCase("SetTimeBan=")) = 0 Then
                 newtext = ""
-                ' The values fultime(1) to fultime(TimeBanCount) are joined with "/", so 30 and 60 give
-                ' "30/60". When TimeBanCount is 0, the default below is written.
+                ' The values fultime(1) to fultime(TimeBanCount) are joined with "/", so 30 and 60
+                ' give "30/60". When TimeBanCount is 0, the default below is written.
                 For et = 1 To TimeBanCount
                     newtext = newtext + LTrim$(Str$(fultime(et))) + "/"
                 Next et

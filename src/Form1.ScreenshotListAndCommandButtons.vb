@@ -13,8 +13,8 @@ Partial Public Class Form1
         ' new screenshots.
         Dim i As Object = My.Computer.FileSystem.GetFiles(TextBox6.Text, FileIO.SearchOption.SearchTopLevelOnly, "*.jpg").Count
         If i = ListBox1.Items.Count Then
-            ' ListFilled is set only here, so the first fill adds names without loading a picture and
-            ' later additions load one.
+            ' ListFilled is set only here, so the first fill adds names without loading a picture
+            ' and later additions load one.
             ListFilled = 1
             Exit Sub
         End If
@@ -36,8 +36,8 @@ Partial Public Class Form1
                 ListBox1.Items.Add(File01)
                 If ListFilled = 1 Then
                     If CheckBox31.Checked Then
-                        ' With CheckBox31 checked the newest added file is shown; otherwise ScreenIndex
-                        ' keeps the earlier selection.
+                        ' With CheckBox31 checked the newest added file is shown; otherwise
+                        ' ScreenIndex keeps the earlier selection.
                         ScreenIndex = ListBox1.Items.Count - 1
                     End If
                     ListImage = TextBox6.Text & "\" + ListBox1.Items(ScreenIndex)
